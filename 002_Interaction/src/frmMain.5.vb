@@ -296,6 +296,21 @@ Partial Public Class frmMain
         End Try
     End Sub
 
+    Private Function GetEncoderInfo(ByVal mimeType As String) As ImageCodecInfo
+        'find the installed encoder for the mime type
+        Dim codec As ImageCodecInfo
+        For Each codec In ImageCodecInfo.GetImageEncoders()
+            If codec.MimeType = mimeType Then
+                Return codec
+            End If
+        Next
+        Return Nothing
+    End Function
+
+    Public Sub SetStatisticalOutputText(ByVal text As String)
+        txtStatisticalOutput.Text = text
+    End Sub
+
     Private Sub PrintDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument.PrintPage
         Dim virtualFont As New Font("Courier New", 9)
         Try

@@ -180,5 +180,5 @@ Partial Public Class frmMain
     ''' A single registration form is created together with the main form, whether or not it is
     ''' ever shown.
     ''' </summary>
-    Private r As New frmRegister
+    Private r As New frmRegistrationCode
 End Class

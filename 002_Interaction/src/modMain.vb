@@ -6,7 +6,7 @@ Module modMain
 
     'for registration settings
     Public m As New frmMain
-    Private splash As New frmSplash
+    Private splash As New frmAbout
     Public Registered As Boolean = False
 
     'used for hotkeys
@@ -33,6 +33,11 @@ Module modMain
     Public CovariateIndex() As Integer
     Public RegressionValue() As Double
     Public UseScale As Boolean
+
+    'conditions of the main form (frmMain.SetCondition)
+    Public Enum ProcessConditions
+        Ready = 0
+    End Enum
 
 #End Region
 
