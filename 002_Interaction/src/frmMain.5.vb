@@ -404,6 +404,71 @@ Partial Public Class frmMain
         NewInteractionGraph()
     End Sub
 
+    Private Sub MenuFileOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuFileOpen.Click
+        FileOpenGraph(0, "")
+    End Sub
+
+    Private Sub MenuFileSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuFileSave.Click
+        FileSave()
+    End Sub
+
+    Private Sub MenuFileExportGraph_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuFileExportGraph.Click
+        FileExportGraph()
+    End Sub
+
+    Private Sub MenuFilePrintStatisticalOutput_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuFilePrintStatisticalOutput.Click
+        FilePrintStatisticalOutput()
+    End Sub
+
+    Private Sub MenuEditCut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuEditCut.Click
+        EditCut()
+    End Sub
+
+    Private Sub MenuEditCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuEditCopy.Click
+        EditCopy()
+    End Sub
+
+    Private Sub MenuEditPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuEditPaste.Click
+        EditPaste()
+    End Sub
+
+    Private Sub MenuEditDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuEditDelete.Click
+        EditDelete()
+    End Sub
+
+    Private Sub MenuViewInteractionGraph_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuViewInteractionGraph.Click
+        TabControl.SelectedIndex = 0
+    End Sub
+
+    Private Sub MenuViewStatisticalOutput_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuViewStatisticalOutput.Click
+        TabControl.SelectedIndex = 1
+    End Sub
+
+    Private Sub TabControl_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl.SelectedIndexChanged
+        'the view menu follows the tab
+        SetCondition(1)
+    End Sub
+
+    Private Sub MenuHelpOnlineHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuHelpOnlineHelp.Click
+        OnlineHelp()
+    End Sub
+
+    Private Sub MenuHelpRegisterNow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuHelpRegisterNow.Click
+        r.ShowDialog()
+    End Sub
+
+    Private Sub MenuHelpAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuHelpAbout.Click
+        Dim about As New frmAbout
+        about.ShowDialog()
+    End Sub
+
+    Private Sub txtStatisticalOutput_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtStatisticalOutput.KeyPress
+        'only registered users may copy the output
+        If Not Registered Then
+            e.Handled = True
+        End If
+    End Sub
+
     Private Sub NewInteractionGraph()
         'make frmNewGraphWizard
         Dim nn As New frmNewGraphWizard

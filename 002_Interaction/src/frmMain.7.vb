@@ -434,6 +434,196 @@ Partial Public Class frmMain
         btnApplySize.Enabled = True
     End Sub
 
+    ''' <summary>
+    ''' After an Apply: the graph is drawn again, counts as modified, and Apply waits for the next
+    ''' change.
+    ''' </summary>
+    Private Sub GraphChanged(ByVal btnApply As Button)
+        DrawGraph()
+        modified = True
+        btnApply.Enabled = False
+    End Sub
+
+    Private Sub btnApplyColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApplyColor.Click
+        If Tree.SelectedNode.FullPath = "Interaction Graph\Background Color" Then
+            iGraph.BackColor = lblColorCurrent.BackColor
+        Else
+            chartArea.BackColor = lblColorCurrent.BackColor
+        End If
+        lblColorText.Text = "Current"
+        GraphChanged(btnApplyColor)
+    End Sub
+
+    Private Sub btnApplyBorder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApplyBorder.Click
+        If Tree.SelectedNode.FullPath = "Interaction Graph\Border" Then
+            iGraph.Border = chkBorder.Checked
+        Else
+            chartArea.Border = chkBorder.Checked
+        End If
+        GraphChanged(btnApplyBorder)
+    End Sub
+
+    Private Sub btnApplyVisibility_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApplyVisibility.Click
+        Select Case Tree.SelectedNode.FullPath
+            Case "Legend\Visibility" : legend.Visible = chkVisibility.Checked
+            Case "Title\Visibility" : title.Visible = chkVisibility.Checked
+            Case "X-Axis\Caption Visibility" : xAxis.Visible = chkVisibility.Checked
+            Case "Y-Axis\Caption Visibility" : yAxis.Visible = chkVisibility.Checked
+        End Select
+        GraphChanged(btnApplyVisibility)
+    End Sub
+
+    Private Sub btnApplySize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApplySize.Click
+        iGraph.Size = New SizeF(CSng(txtWidth.Text), CSng(txtHeight.Text))
+        GraphChanged(btnApplySize)
+        'center the graph again
+        ResizeForm()
+    End Sub
+
+    Private Sub btnApplyAntialiasing_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApplyAntialiasing.Click
+        lines.AntiAlias = chkAntialias.Checked
+        GraphChanged(btnApplyAntialiasing)
+    End Sub
+
+    Private Sub btnApplyILColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApplyILColor.Click
+        lines.LineColor(cboILColor.SelectedIndex) = lblILColorCurrent.BackColor
+        lblColorCurrentText.Text = "Current"
+        GraphChanged(btnApplyILColor)
+        PopulateImageListInteractionLines()
+        cboILColor.Refresh()
+    End Sub
+
+    Private Sub cboILStyle_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboILStyle.SelectedIndexChanged
+        'show the style and width of the chosen line
+        If cboILStyle.SelectedIndex > -1 Then
+            SetupILStylePanel()
+            lblILStyleCurrentText.Text = "Current"
+        End If
+    End Sub
+
+    Private Sub btnApplyILStyle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApplyILStyle.Click
+        lines.LineStyle(cboILStyle.SelectedIndex) = lblILStyleCurrent.Tag
+        lines.LineWidth(cboILStyle.SelectedIndex) = cboILWidth.SelectedIndex + 1
+        lblILStyleCurrentText.Text = "Current"
+        GraphChanged(btnApplyILStyle)
+        PopulateImageListInteractionLines()
+        cboILStyle.Refresh()
+    End Sub
+
+    Private Sub cboLegendItemText_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboLegendItemText.SelectedIndexChanged
+        If cboLegendItemText.SelectedIndex > -1 Then
+            txtLegendItemText.Text = CType(legend.Item(cboLegendItemText.SelectedIndex), String)
+            btnApplyLegendItemText.Enabled = False
+        End If
+    End Sub
+
+    Private Sub txtLegendItemText_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLegendItemText.TextChanged
+        btnApplyLegendItemText.Enabled = True
+    End Sub
+
+    Private Sub btnApplyLegendItemText_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApplyLegendItemText.Click
+        legend.Item(cboLegendItemText.SelectedIndex) = txtLegendItemText.Text
+        GraphChanged(btnApplyLegendItemText)
+        PopulateImageListInteractionLines()
+        cboLegendItemText.Refresh()
+    End Sub
+
+    Private Sub txtText_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtText.TextChanged
+        btnApplyText.Enabled = True
+    End Sub
+
+    Private Sub btnApplyText_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApplyText.Click
+        Select Case Tree.SelectedNode.FullPath
+            Case "Legend\Title Text" : legend.TitleText = txtText.Text
+            Case "Title\Text" : title.Text = txtText.Text
+            Case "X-Axis\Text" : xAxis.Text = txtText.Text
+            Case "Y-Axis\Text" : yAxis.Text = txtText.Text
+        End Select
+        GraphChanged(btnApplyText)
+    End Sub
+
+    Private Sub cboFont_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboFont.SelectedIndexChanged, cboFontSize.SelectedIndexChanged
+        'GetFont reads the choices from the Tags
+        sender.Tag = sender.SelectedIndex
+        btnApplyFont.Enabled = True
+    End Sub
+
+    Private Sub chkFont_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkFontBold.CheckedChanged, chkFontItalic.CheckedChanged
+        btnApplyFont.Enabled = True
+    End Sub
+
+    Private Sub btnApplyFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApplyFont.Click
+        Select Case Tree.SelectedNode.FullPath
+            Case "Legend\Item Font" : legend.ItemFont = GetFont()
+            Case "Legend\Title Font" : legend.TitleFont = GetFont()
+            Case "Title\Font" : title.Font = GetFont()
+            Case "X-Axis\Font" : xAxis.Font = GetFont()
+            Case "X-Axis\Scale Font" : xAxis.ScaleFont = GetFont()
+            Case "Y-Axis\Font" : yAxis.Font = GetFont()
+            Case "Y-Axis\Scale Font" : yAxis.ScaleFont = GetFont()
+        End Select
+        GraphChanged(btnApplyFont)
+    End Sub
+
+    Private Function ScaleAxis() As Axis
+        If Tree.SelectedNode.FullPath = "X-Axis\Scale" Then
+            Return xAxis
+        Else
+            Return yAxis
+        End If
+    End Function
+
+    Private Sub Scale_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtScaleMax.KeyPress, txtScaleMin.KeyPress, txtScaleIncrement.KeyPress
+        ' Digits and control keys, one "." and one "-" in the first position.
+        If Char.IsControl(e.KeyChar) = False And Char.IsDigit(e.KeyChar) = False Then
+            If e.KeyChar = "." Then
+                If sender.Text.IndexOf(".") <> -1 Then e.Handled = True
+            ElseIf e.KeyChar = "-" Then
+                If sender.Text.IndexOf("-") <> -1 Or sender.SelectionStart <> 0 Then e.Handled = True
+            Else
+                e.Handled = True
+            End If
+        End If
+    End Sub
+
+    Private Sub txtScaleNumberOfDecimals_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtScaleNumberOfDecimals.KeyPress
+        If Char.IsControl(e.KeyChar) = False And Char.IsDigit(e.KeyChar) = False Then
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub Scale_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtScaleMax.TextChanged, txtScaleMin.TextChanged, txtScaleIncrement.TextChanged, txtScaleNumberOfDecimals.TextChanged
+        btnApplyScale.Enabled = True
+    End Sub
+
+    Private Sub Scale_Validating(ByVal sender As Object, ByVal e As CancelEventArgs) Handles txtScaleMax.Validating, txtScaleMin.Validating, txtScaleIncrement.Validating, txtScaleNumberOfDecimals.Validating
+        ' An entry that is not a number is replaced by the axis's current value.
+        If Not IsNumeric(sender.Text) Then
+            Select Case sender.Name
+                Case "txtScaleMax" : sender.Text = CType(ScaleAxis().ScaleMax, String)
+                Case "txtScaleMin" : sender.Text = CType(ScaleAxis().ScaleMin, String)
+                Case "txtScaleIncrement" : sender.Text = CType(ScaleAxis().ScaleIncrement, String)
+                Case "txtScaleNumberOfDecimals" : sender.Text = CType(ScaleAxis().ScaleNumberOfDecimals, String)
+            End Select
+            sender.SelectAll()
+            btnApplyScale.Enabled = False
+            e.Cancel = True
+        End If
+    End Sub
+
+    Private Sub btnApplyScale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApplyScale.Click
+        ' DrawGraph divides the range by the increment, so an empty range or increment is refused.
+        If Not (IsNumeric(txtScaleMax.Text) And IsNumeric(txtScaleMin.Text) And IsNumeric(txtScaleIncrement.Text) And IsNumeric(txtScaleNumberOfDecimals.Text)) OrElse CDbl(txtScaleMax.Text) <= CDbl(txtScaleMin.Text) OrElse CDbl(txtScaleIncrement.Text) <= 0 Then
+            MsgBox("The scale maximum must be greater than the scale minimum, and the scale increment greater than 0.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Scale")
+            Return
+        End If
+        ScaleAxis().ScaleMax = CDbl(txtScaleMax.Text)
+        ScaleAxis().ScaleMin = CDbl(txtScaleMin.Text)
+        ScaleAxis().ScaleIncrement = CDbl(txtScaleIncrement.Text)
+        ScaleAxis().ScaleNumberOfDecimals = CInt(txtScaleNumberOfDecimals.Text)
+        GraphChanged(btnApplyScale)
+    End Sub
+
     Private Sub PopulateImageListInteractionLines()
         Dim backgroundImage As Bitmap
         Dim lineGraphics As Graphics
