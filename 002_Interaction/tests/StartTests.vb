@@ -1,0 +1,52 @@
+Imports System.Diagnostics
+
+Public Class StartTests
+    <Fact>
+    Public Sub StartShowsTheAboutBoxThenTheUnregisteredMainWindowReady()
+        Dim keyFile As String = IO.Path.Combine(Application.StartupPath, "registeration.key")
+        IO.File.Delete(keyFile)
+        Dim title As String = Nothing
+        Dim ready As Boolean
+        Dim titles = RunModal(Sub()
+                                  If m.Visible Then m.Hide()
+                                  modMain.Main()
+                              End Sub,
+                              Sub(f)
+                                  If TypeOf f Is frmAbout Then
+                                      Click(f, "picOut_Click")
+                                  ElseIf f Is m Then
+                                      title = m.Text
+                                      ready = Not m.TabControl.Visible And m.MenuFileNew.Enabled And m.MenuFileOpen.Enabled And Not m.MenuFileSave.Enabled And m.MenuHelpRegisterNow.Visible
+                                      m.Close()
+                                  End If
+                              End Sub)
+        Assert.Equal(2, titles.Count)
+        Assert.False(Registered)
+        Assert.Equal("0", IO.File.ReadAllText(keyFile).Trim())
+        Assert.StartsWith("Interaction!  ", title)
+        Assert.EndsWith(" unregistered", title)
+        Assert.True(ready)
+    End Sub
+
+    <Fact>
+    Public Sub LauncherEndsInItsOnlineHelpMessage()
+        Dim launcher As Process = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(IO.Path.GetDirectoryName(DataPath), "InteractionOnlineHelpLauncher.exe") & """") With {.UseShellExecute = False})
+        Dim window As String = ""
+        For i As Integer = 1 To 60
+            window = Xdotool("search --name ""^Online Help$""").Trim()
+            If window <> "" Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        Assert.NotEqual("", window)
+        Xdotool("key --window " & window.Split(CChar(vbLf))(0) & " Return")
+        Assert.True(launcher.WaitForExit(20000))
+        Assert.Equal(0, launcher.ExitCode)
+    End Sub
+
+    Private Function Xdotool(ByVal args As String) As String
+        Dim p As Process = Process.Start(New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim output As String = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return output
+    End Function
+End Class
