@@ -8,8 +8,12 @@ Public Class StartTests
         Dim title As String = Nothing
         Dim ready As Boolean
         Dim titles = RunModal(Sub()
+                                  ' other tests may have shown the shared main window
                                   If m.Visible Then m.Hide()
+                                  m.Enabled = True
                                   modMain.Main()
+                                  ' closing disposes it, so the later tests get a new one
+                                  m = New frmMain
                               End Sub,
                               Sub(f)
                                   If TypeOf f Is frmAbout Then
