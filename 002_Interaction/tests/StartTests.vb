@@ -8,9 +8,9 @@ Public Class StartTests
         Dim title As String = Nothing
         Dim ready As Boolean
         Dim titles = RunModal(Sub()
-                                  ' other tests may have shown the shared main window
+                                  ' a new main window, as at a real start, whatever other tests did to theirs
                                   If m.Visible Then m.Hide()
-                                  m.Enabled = True
+                                  m = New frmMain
                                   modMain.Main()
                                   ' closing disposes it, so the later tests get a new one
                                   m = New frmMain
