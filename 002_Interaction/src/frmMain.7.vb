@@ -597,8 +597,9 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub Scale_Validating(ByVal sender As Object, ByVal e As CancelEventArgs) Handles txtScaleMax.Validating, txtScaleMin.Validating, txtScaleIncrement.Validating, txtScaleNumberOfDecimals.Validating
-        ' An entry that is not a number is replaced by the axis's current value.
-        If Not IsNumeric(sender.Text) Then
+        ' An entry that is not a number is replaced by the axis's current value, while the scale
+        ' panel is open (the form also validates its boxes when it closes).
+        If PanelScale.Visible And Not IsNumeric(sender.Text) Then
             Select Case sender.Name
                 Case "txtScaleMax" : sender.Text = CType(ScaleAxis().ScaleMax, String)
                 Case "txtScaleMin" : sender.Text = CType(ScaleAxis().ScaleMin, String)

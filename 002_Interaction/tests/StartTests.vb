@@ -21,7 +21,7 @@ Public Class StartTests
                                   ElseIf f Is m Then
                                       title = m.Text
                                       ready = Not m.TabControl.Visible And m.MenuFileNew.Enabled And m.MenuFileOpen.Enabled And Not m.MenuFileSave.Enabled And m.MenuHelpRegisterNow.Visible
-                                      m.Close()
+                                      m.DialogResult = DialogResult.Cancel
                                   End If
                               End Sub)
         Assert.Equal(2, titles.Count)

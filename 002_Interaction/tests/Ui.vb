@@ -9,11 +9,14 @@ Imports System.Threading
 ''' </summary>
 Friend Module Ui
     Private invoker As Control
+    Private uiFailure As Exception
     Public ReadOnly DataPath As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Ui).Assembly.Location), "data")
 
     Private Sub StartUiThread()
         Dim ready As New ManualResetEvent(False)
         Dim t As New Thread(Sub()
+                                ' an exception in an event handler fails the running test instead of ending the loop
+                                AddHandler Application.ThreadException, Sub(sender, e) uiFailure = e.Exception
                                 invoker = New Control()
                                 invoker.CreateControl()
                                 ready.Set()
@@ -51,6 +54,7 @@ Friend Module Ui
     Public Function RunModal(ByVal action As Action, ByVal onDialog As Action(Of Form)) As List(Of String)
         Dim seen As New List(Of Form)
         Dim titles As New List(Of String)
+        Dim failure As Exception = Nothing
         RunOnUiThread(Sub()
                 Dim t As New Windows.Forms.Timer With {.Interval = 100}
                 AddHandler t.Tick, Sub()
@@ -58,7 +62,15 @@ Friend Module Ui
                                            If f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f) Then
                                                seen.Add(f)
                                                titles.Add(f.Text)
-                                               onDialog(f)
+                                               ' posted, so that the timer can tick again for a dialog that onDialog opens
+                                               invoker.BeginInvoke(CType(Sub()
+                                                                             Try
+                                                                                 onDialog(f)
+                                                                             Catch ex As Exception
+                                                                                 If failure Is Nothing Then failure = ex
+                                                                                 f.Dispose()
+                                                                             End Try
+                                                                         End Sub, MethodInvoker))
                                            End If
                                        Next
                                    End Sub
@@ -69,6 +81,9 @@ Friend Module Ui
                     t.Dispose()
                 End Try
             End Sub)
+        If failure Is Nothing Then failure = uiFailure
+        uiFailure = Nothing
+        If failure IsNot Nothing Then Throw New Exception(failure.ToString(), failure)
         Return titles
     End Function
 
