@@ -711,8 +711,11 @@ Public Class frmNewGraphWizard
         For i = 0 To levels.Length - 1
             m.lines(i) = Var(IndependentIndex).Min
             m.lines.XMax(i) = Var(IndependentIndex).Max
-            m.lines.YMin(i) = RegressionValue(0) + RegressionValue(1) * m.lines(i) + RegressionValue(2) * levels(i) + RegressionValue(3) * m.lines(i) * levels(i) + covariateTerm
-            m.lines.YMax(i) = RegressionValue(0) + RegressionValue(1) * m.lines.XMax(i) + RegressionValue(2) * levels(i) + RegressionValue(3) * m.lines.XMax(i) * levels(i) + covariateTerm
+            ' at a level the fitted line has intercept b0 + b2 * level and slope b1 + b3 * level
+            Dim intercept As Double = RegressionValue(0) + RegressionValue(2) * levels(i) + covariateTerm
+            Dim slope As Double = RegressionValue(1) + RegressionValue(3) * levels(i)
+            m.lines.YMin(i) = intercept + slope * m.lines(i)
+            m.lines.YMax(i) = intercept + slope * m.lines.XMax(i)
             m.legend(i) = captions(i)
         Next
         m.legend.TitleText = v.Name
@@ -804,10 +807,11 @@ Public Class frmNewGraphWizard
                     Dim fields(reader.FieldCount - 1) As String
                     Dim used As Boolean = False
                     For i = 0 To reader.FieldCount - 1
-                        If TypeOf reader.GetValue(i) Is Double Then
-                            fields(i) = CType(reader.GetValue(i), Double).ToString("R", Globalization.CultureInfo.InvariantCulture)
-                        ElseIf Not reader.GetValue(i) Is Nothing Then
-                            fields(i) = reader.GetValue(i).ToString()
+                        Dim value As Object = reader.GetValue(i)
+                        If TypeOf value Is Double Then
+                            fields(i) = CType(value, Double).ToString("R", Globalization.CultureInfo.InvariantCulture)
+                        ElseIf Not value Is Nothing Then
+                            fields(i) = value.ToString()
                         Else
                             fields(i) = ""
                         End If
@@ -898,9 +902,8 @@ Public Class frmNewGraphWizard
 
             ' the long variable names record maps short names to the names as the dictionary holds them
             For Each pair As String In longNames.Split(vbTab)
-                If pair.IndexOf("=") > 0 AndAlso names.IndexOf(pair.Substring(0, pair.IndexOf("="))) >= 0 Then
-                    names(names.IndexOf(pair.Substring(0, pair.IndexOf("=")))) = pair.Substring(pair.IndexOf("=") + 1)
-                End If
+                Dim nameParts() As String = pair.Split(New Char() {"="c}, 2)
+                If nameParts.Length = 2 AndAlso names.IndexOf(nameParts(0)) >= 0 Then names(names.IndexOf(nameParts(0))) = nameParts(1)
             Next
 
             ' data: each case is one 8-byte element a segment
