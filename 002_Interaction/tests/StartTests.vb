@@ -35,16 +35,20 @@ Public Class StartTests
     <Fact>
     Public Sub LauncherEndsInItsOnlineHelpMessage()
         Dim launcher As Process = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(IO.Path.GetDirectoryName(DataPath), "InteractionOnlineHelpLauncher.exe") & """") With {.UseShellExecute = False})
-        Dim window As String = ""
-        For i As Integer = 1 To 60
-            window = Xdotool("search --name ""^Online Help$""").Trim()
-            If window <> "" Then Exit For
-            Threading.Thread.Sleep(500)
-        Next
-        Assert.NotEqual("", window)
-        Xdotool("key --window " & window.Split(CChar(vbLf))(0) & " Return")
-        Assert.True(launcher.WaitForExit(20000))
-        Assert.Equal(0, launcher.ExitCode)
+        Try
+            Dim window As String = ""
+            For i As Integer = 1 To 60
+                window = Xdotool("search --name ""^Online Help$""").Trim()
+                If window <> "" Then Exit For
+                Threading.Thread.Sleep(500)
+            Next
+            Assert.NotEqual("", window)
+            Xdotool("key --window " & window.Split(CChar(vbLf))(0) & " Return")
+            Assert.True(launcher.WaitForExit(20000))
+            Assert.Equal(0, launcher.ExitCode)
+        Finally
+            If Not launcher.HasExited Then launcher.Kill()
+        End Try
     End Sub
 
     Private Function Xdotool(ByVal args As String) As String

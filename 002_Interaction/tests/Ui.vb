@@ -17,9 +17,17 @@ Friend Module Ui
         Dim t As New Thread(Sub()
                                 ' an exception in an event handler fails the running test instead of ending the loop
                                 AddHandler Application.ThreadException, Sub(sender, e) uiFailure = e.Exception
-                                invoker = New Control()
-                                invoker.CreateControl()
-                                ready.Set()
+                                Try
+                                    Dim c As New Control()
+                                    c.CreateControl()
+                                    invoker = c
+                                Catch ex As Exception
+                                    ' no display: the tests fail instead of waiting for the thread
+                                    uiFailure = ex
+                                    Return
+                                Finally
+                                    ready.Set()
+                                End Try
                                 Application.Run()
                             End Sub)
         t.SetApartmentState(ApartmentState.STA)
@@ -37,6 +45,7 @@ Friend Module Ui
     Private Sub RunOnUiThread(ByVal action As Action)
         Dim failure As Exception = Nothing
         If invoker Is Nothing Then StartUiThread()
+        If invoker Is Nothing Then Throw New Exception("The UI thread could not start.", uiFailure)
         invoker.Invoke(CType(Sub()
                                  Try
                                      action()
