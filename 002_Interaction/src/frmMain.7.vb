@@ -302,7 +302,7 @@ Partial Public Class frmMain
         If Not IsNothing(currentTextBox) Then
             ' Passing False means the clipboard data is not kept after the application exits.
             Clipboard.SetDataObject(CType(currentTextBox.SelectedText, Object), False)
-            currentTextBox.Clear()
+            EditDelete()
         End If
     End Sub
 
@@ -396,7 +396,9 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub Size_Validating(ByVal sender As Object, ByVal e As CancelEventArgs) Handles txtHeight.Validating, txtWidth.Validating
-        ' Non-numeric and out-of-range entries both restore the graph's current size for that box.
+        ' Non-numeric and out-of-range entries both restore the graph's current size for that box,
+        ' while the size panel is open (the form also validates its boxes when it closes).
+        If Not PanelSize.Visible Then Return
         If IsNumeric(sender.Text) Then
             If Convert.ToInt32(sender.Text) < 100 Or Convert.ToInt32(sender.Text) > 2000 Then
                 MsgBox("Please enter an integer between 100 and 2000.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Graph Size")

@@ -158,9 +158,12 @@ Public Class frmNewGraphWizard
         Dim Unique As Boolean
         Dim i, j As Integer
 
-        ' Slot 0 is seeded with the first case (i is still 0 here), so the list of distinct values
-        ' starts with one entry.
-        UniqueValues(i) = v(i)
+        ' Slot 0 is seeded with the first case that is not missing (the last case when all are
+        ' missing), so the list of distinct values starts with one entry.
+        Do While i < Variable.NumberOfCases - 1 AndAlso v(i) = -999999
+            i += 1
+        Loop
+        UniqueValues(0) = v(i)
         For i = 0 To Variable.NumberOfCases - 1
             ' -999999 is the internal missing marker (the same number txtMissing shows by
             ' default), so those cases are never counted as distinct values.

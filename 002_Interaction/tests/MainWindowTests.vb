@@ -162,9 +162,10 @@ Public Class MainWindowTests
                 m.txtText.Select(0, 6)
                 Click(m, "MenuEditDelete_Click")
                 Assert.Equal("world", m.txtText.Text)
-                m.txtText.SelectAll()
+                m.txtText.Select(1, 3)
                 Click(m, "MenuEditCut_Click")
-                Assert.Equal("", m.txtText.Text)
+                Assert.Equal("wd", m.txtText.Text)
+                m.txtText.Select(1, 0)
                 Click(m, "MenuEditPaste_Click")
                 Assert.Equal("world", m.txtText.Text)
 

@@ -21,6 +21,11 @@ Public Class StartTests
                                   ElseIf f Is m Then
                                       title = m.Text
                                       ready = Not m.TabControl.Visible And m.MenuFileNew.Enabled And m.MenuFileOpen.Enabled And Not m.MenuFileSave.Enabled And m.MenuHelpRegisterNow.Visible
+                                      ' closed as a user does; an unmodified window closes without a message
+                                      m.Close()
+                                  Else
+                                      ' a message that keeps the window open: the test ends and fails on the count
+                                      Answer(f, "OK")
                                       m.DialogResult = DialogResult.Cancel
                                   End If
                               End Sub)

@@ -93,6 +93,25 @@ Public Class WizardTests
     End Sub
 
     <Fact>
+    Public Sub AModeratorWhoseFirstCaseIsMissingGetsTheMeasureAndValuesOfItsOtherCases()
+        Dim found As New List(Of String)
+        Run(Sub()
+                Dim w As New frmNewGraphWizard
+                For Each cases() As Double In {New Double() {1, 2, 1}, New Double() {-999999, 1, 2, 1}}
+                    Variable.NumberOfCases = cases.Length
+                    Var = {New Variable("z", Variable.Types.Numeric, cases.Length, 0)}
+                    For i As Integer = 0 To cases.Length - 1
+                        Var(0)(i) = cases(i)
+                    Next
+                    CallPrivate(w, "DetermineVariableMeasureType", 0)
+                    found.Add(CStr(Var(0).Measure) & ": " & String.Join(", ", CType(Var(0).UniqueValues, Double())))
+                Next
+                w.Dispose()
+            End Sub)
+        Assert.Equal(New String() {"0: 1, 2", "0: 1, 2"}, found.ToArray())
+    End Sub
+
+    <Fact>
     Public Sub MissingNumberOptionDropsTheMarkedCases()
         Run(Sub() ThroughStep3("y", "x", "w", {"m"}, "-99"))
         Dim line As String = m.txtStatisticalOutput.Text.Split(CChar(vbLf)).First(Function(l) l.TrimStart().StartsWith("y: "))
