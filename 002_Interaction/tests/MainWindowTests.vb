@@ -25,7 +25,7 @@ Public Class MainWindowTests
     ''' <summary>Answers the program's save dialog with a file name and a filter.</summary>
     Private Shared Sub SaveAs(ByVal f As Form, ByVal fileName As String, ByVal filterIndex As Integer)
         For Each c As ComboBox In AllControls(f).OfType(Of ComboBox).Where(Function(b) b.GetType() Is GetType(ComboBox))
-            If c.Items.Count > 0 Then c.SelectedIndex = filterIndex - 1 Else c.Text = fileName
+            If c.DropDownStyle = ComboBoxStyle.DropDownList Then c.SelectedIndex = filterIndex - 1 Else c.Text = fileName
         Next
         Answer(f, "Save")
     End Sub
