@@ -146,11 +146,11 @@ Public Class frmAbout
         'This Sub is called upon clicking the About form.
 
         On Error Resume Next
-        ' The timer is stopped before Dispose so no tick draws onto picOut while the form is torn
+        ' The timer is stopped before Close so no tick draws onto picOut while the form is torn
         ' down; DoEvents lets already queued messages run first.
         Timer.Enabled = False
         System.Windows.Forms.Application.DoEvents()
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub frmAbout_KeyPress( _
@@ -164,7 +164,7 @@ Public Class frmAbout
         ' Same shutdown order as a click.
         Timer.Enabled = False
         System.Windows.Forms.Application.DoEvents()
-        Me.Dispose()
+        Me.Close()
     End Sub
 
 End Class

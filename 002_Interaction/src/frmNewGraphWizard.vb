@@ -35,7 +35,7 @@ Public Class frmNewGraphWizard
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         m.SetCondition(modMain.ProcessConditions.Ready)
-        Me.Dispose()
+        Me.Close()
     End Sub
 
 

@@ -43,7 +43,7 @@ Public Class frmRegistrationCode
                 m.MenuHelpRegisterNow.Visible = False
                 m.Text = "Interaction!  " & Application.ProductVersion.Substring(0, Application.ProductVersion.LastIndexOf("."))
                 MsgBox("Your copy of Interaction! was registered successfully!" & vbLf & vbLf & "Thank you for supporting my doctoral education!", vbInformation + vbOKOnly, "Registration")
-                Me.Dispose()
+                Me.Close()
                 Exit Sub
 
             ElseIf strRegCode = "" Then

@@ -256,7 +256,7 @@ Public Class MainWindowTests
                                                             CallPrivate(f, "frmAbout_KeyPress", f, New KeyPressEventArgs("x"c))
                                                         End Sub)
         Assert.IsType(Of frmAbout)(about)
-        Assert.True(about.IsDisposed)
+        Assert.False(about.Visible)
         Assert.Equal(New String() {"Interaction! - Registration Code"}, RunModal(Sub() Click(m, "MenuHelpRegisterNow_Click"), Sub(f) f.Close()).ToArray())
     End Sub
 

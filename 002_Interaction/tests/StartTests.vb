@@ -38,6 +38,39 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub MainWindowStaysEnabledAfterACancelledWizardAndTheAboutBox()
+        Dim enabled As New List(Of Boolean)
+        Dim titles = RunModal(Sub()
+                                  If m.Visible Then m.Hide()
+                                  m = New frmMain
+                                  ' shown as Main shows it after the splash
+                                  m.ShowDialog()
+                                  m = New frmMain
+                              End Sub,
+                              Sub(f)
+                                  If TypeOf f Is frmAbout Then
+                                      Click(f, "picOut_Click")
+                                  ElseIf TypeOf f Is frmNewGraphWizard Then
+                                      Click(f, "btnCancel_Click")
+                                  ElseIf f Is m Then
+                                      Click(m, "MenuFileNew_Click")
+                                      enabled.Add(m.Enabled)
+                                      Click(m, "MenuHelpAbout_Click")
+                                      enabled.Add(m.Enabled)
+                                      m.Close()
+                                      ' a window that stays open fails on the list instead of waiting
+                                      enabled.Add(Not m.Visible)
+                                      m.DialogResult = DialogResult.Cancel
+                                  Else
+                                      Answer(f, "OK")
+                                      m.DialogResult = DialogResult.Cancel
+                                  End If
+                              End Sub)
+        Assert.Equal(3, titles.Count)
+        Assert.Equal({True, True, True}, enabled)
+    End Sub
+
+    <Fact>
     Public Sub LauncherEndsInItsOnlineHelpMessage()
         Dim launcher As Process = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(IO.Path.GetDirectoryName(DataPath), "InteractionOnlineHelpLauncher.exe") & """") With {.UseShellExecute = False})
         Try
