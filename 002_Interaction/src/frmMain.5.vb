@@ -144,6 +144,7 @@ Partial Public Class frmMain
         'decalare needed objects
         Dim iGraphObjectList As New ArrayList
         Dim f As New BinaryFormatter
+        f.Binder = New GraphCanvasBinder
         'if the current graph is modified, and they don't want to save it, don't close it
         If modified Then
             If MsgBox("The current graph has been modified. Do you want to open a new graph without saving these changes?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Open Graph Canvas") = MsgBoxResult.No Then
@@ -166,9 +167,9 @@ Partial Public Class frmMain
                 End If
                 If fileName <> "" Then
                     'get the file name, open it
-                    Dim s As New FileStream(fileName, FileMode.Open)
-                    iGraphObjectList = f.Deserialize(s)
-                    s.Close()
+                    Using s As New FileStream(fileName, FileMode.Open)
+                        iGraphObjectList = f.Deserialize(s)
+                    End Using
                     iGraphObjectList.TrimToSize()
                     'fill in all the properties
                     iGraph = CType(iGraphObjectList(0), InteractionGraph)
@@ -232,9 +233,9 @@ Partial Public Class frmMain
                     iGraphObjectList.Add(statisticalOutput)
                     iGraphObjectList.TrimToSize()
                     'write the list to the file
-                    Dim s As New FileStream(fileName, FileMode.Create)
-                    f.Serialize(s, iGraphObjectList)
-                    s.Close()
+                    Using s As New FileStream(fileName, FileMode.Create)
+                        f.Serialize(s, iGraphObjectList)
+                    End Using
                     modified = False
                 End If
             Else
@@ -273,6 +274,7 @@ Partial Public Class frmMain
                             bmp = New Bitmap(Graph.Image, Convert.ToInt32(300 * Graph.Image.Width / Graph.Image.HorizontalResolution), Convert.ToInt32(300 * Graph.Image.Height / Graph.Image.VerticalResolution))
                             bmp.SetResolution(300, 300)
                             bmp.Save(fileName, ImageFormat.Bmp)
+                            bmp.Dispose()
                         Case 3
                             encoderParams.Param(0) = qualityParam
                             codec = GetEncoderInfo("image/jpeg")
@@ -283,6 +285,7 @@ Partial Public Class frmMain
                             bmp = New Bitmap(Graph.Image, Convert.ToInt32(300 * Graph.Image.Width / Graph.Image.HorizontalResolution), Convert.ToInt32(300 * Graph.Image.Height / Graph.Image.VerticalResolution))
                             bmp.SetResolution(300, 300)
                             bmp.Save(fileName, codec, encoderParams)
+                            bmp.Dispose()
                     End Select
                 End If
             Else
@@ -342,6 +345,7 @@ Partial Public Class frmMain
             'if there was an erros, tell the user about it
             MsgBox("An error occured while trying to print." + vbCrLf + vbCrLf + "Details: " + x.Message.ToString, MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, "Print Statistical Output")
         End Try
+        virtualFont.Dispose()
     End Sub
 
     Private Sub FilePrintStatisticalOutput()
@@ -371,7 +375,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub MenuFileExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuFileExit.Click
-        End
+        Me.Close()
     End Sub
 
     Private Sub ToolBar_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar.ButtonClick
@@ -679,5 +683,23 @@ Partial Public Class frmMain
         Next n
         Tree.EndUpdate()
     End Sub
+
+    ''' <summary>
+    ''' Lets a graph canvas file bring back only the types that FileSave writes into it.
+    ''' </summary>
+    Private Class GraphCanvasBinder
+        Inherits System.Runtime.Serialization.SerializationBinder
+
+        Private Shared ReadOnly allowedTypes() As Type = {GetType(ArrayList), GetType(InteractionGraph), GetType(Title), GetType(Axis), GetType(Legend), GetType(ChartArea), GetType(InteractionLines), GetType(StatisticalOutput), _
+            GetType(Font), GetType(FontStyle), GetType(GraphicsUnit), GetType(Color), GetType(SizeF)}
+
+        Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+            Dim t As Type
+            For Each t In allowedTypes
+                If t.FullName = typeName Then Return t
+            Next
+            Throw New System.Runtime.Serialization.SerializationException("A graph canvas cannot hold the type " & typeName & ".")
+        End Function
+    End Class
 
 End Class

@@ -8,7 +8,9 @@ Partial Public Class frmMain
         Dim iGraphics As Bitmap 'used as a pointer to the bitmap image
         Dim iBrush As Brush 'brush used to draw text and shapes
         ' The bitmap takes its resolution from the Graph control's graphics.
-        iGraphics = New Bitmap(iGraph.Size.Width, iGraph.Size.Height, Graph.CreateGraphics) 'set the image to blank bitmap
+        Dim graphControlGraphics As Graphics = Graph.CreateGraphics
+        iGraphics = New Bitmap(iGraph.Size.Width, iGraph.Size.Height, graphControlGraphics) 'set the image to blank bitmap
+        graphControlGraphics.Dispose()
         gr = Graphics.FromImage(iGraphics) 'set the graphic to the blank image
         iBrush = New SolidBrush(iGraph.BackColor)
         Dim iPen As Pen = New Pen(Color.Black, 1)
@@ -180,6 +182,9 @@ Partial Public Class frmMain
             ' The legend width is the larger of its title and the widest marker plus caption, plus
             ' an 8 pixel margin.
             iMarkerLineWidth = 24
+            For i = 0 To legend.ItemCount - 1
+                If 8 * lines.LineWidth(i) > iMarkerLineWidth Then iMarkerLineWidth = 8 * lines.LineWidth(i)
+            Next
             For i = 0 To legend.ItemCount - 1
                 'draw the marker line
                 If 8 * lines.LineWidth(i) > iMarkerLineWidth Then
@@ -369,12 +374,11 @@ Partial Public Class frmMain
         'PLOT EACH POINT
         For i = 0 To lines.LineCount - 1
             'Test so that we do not draw the line if needed
-            If lines.YMin(i) < yAxis.ScaleMin And lines.YMax(i) < yAxis.ScaleMin Then Exit For
-            ' Each Exit For here ends the whole loop, so once one line lies wholly outside the
-            ' scales no later line is drawn either.
-            If lines.YMin(i) > yAxis.ScaleMax And lines.YMax(i) > yAxis.ScaleMax Then Exit For
-            If lines(i) < xAxis.ScaleMin And lines.XMax(i) < xAxis.ScaleMin Then Exit For
-            If lines(i) > xAxis.ScaleMax And lines.XMax(i) > xAxis.ScaleMax Then Exit For
+            If lines.YMin(i) < yAxis.ScaleMin And lines.YMax(i) < yAxis.ScaleMin Then Continue For
+            ' A line wholly outside the scales is skipped; the later lines are still drawn.
+            If lines.YMin(i) > yAxis.ScaleMax And lines.YMax(i) > yAxis.ScaleMax Then Continue For
+            If lines(i) < xAxis.ScaleMin And lines.XMax(i) < xAxis.ScaleMin Then Continue For
+            If lines(i) > xAxis.ScaleMax And lines.XMax(i) > xAxis.ScaleMax Then Continue For
             'calculate the slope of the line
             sSlope = (lines.YMax(i) - lines.YMin(i)) / (lines.XMax(i) - lines(i))
             If sSlope = 0 Then
@@ -389,10 +393,10 @@ Partial Public Class frmMain
             ' e.g. a 0 to 100 scale over 400 pixels gives 0.25.
             y2 = (xAxis.ScaleMax - xAxis.ScaleMin) / (xAxis.ScaleMaxLoc - xAxis.ScaleMinLoc)
 
-            ' Walks X one pixel's worth at a time. The start is the first sample inside the y
-            ' scale. The end is the last sample before the line leaves the scale, pulled back half
-            ' a step, or the last sample if it never leaves.
-            For X = xAxis.ScaleMin To xAxis.ScaleMax Step y2
+            ' Walks X one pixel's worth at a time over the part of the line inside the x scale. The
+            ' start is the first sample inside the y scale. The end is the last sample before the
+            ' line leaves the scale, pulled back half a step, or the last sample if it never leaves.
+            For X = Math.Max(CDbl(lines(i)), CDbl(xAxis.ScaleMin)) To Math.Min(CDbl(lines.XMax(i)), CDbl(xAxis.ScaleMax)) Step y2
                 Y = (sSlope * X) + sCon
                 'first point?
                 If Not bStarted Then
@@ -471,8 +475,11 @@ Partial Public Class frmMain
             gr.DrawLine(iPen, aint, LeftInt, bint, TopInt)
         Next
 
-        ' The control now holds the bitmap, so only the graphics object is disposed here.
+        ' The control now holds the bitmap, so only the graphics object and the bitmap it
+        ' replaced are disposed here.
+        Dim previousImage As Image = Graph.Image
         Graph.Image = iGraphics 'draw to the screen
+        If Not previousImage Is Nothing Then previousImage.Dispose()
         'clean up object pointers
         gr.Dispose()
         iBrush.Dispose()

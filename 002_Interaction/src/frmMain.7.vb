@@ -314,7 +314,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub EditPaste()
-        If Not IsNothing(currentTextBox) Then
+        ' Only text is pasted; with anything else on the clipboard the box is left as it is.
+        If Not IsNothing(currentTextBox) AndAlso Clipboard.GetDataObject.GetDataPresent(DataFormats.Text) Then
             Dim selectionStart As Integer
 
             ' Delete any selected text
@@ -396,10 +397,11 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub Size_Validating(ByVal sender As Object, ByVal e As CancelEventArgs) Handles txtHeight.Validating, txtWidth.Validating
-        ' Non-numeric and out-of-range entries both restore the graph's current size for that box,
-        ' while the size panel is open (the form also validates its boxes when it closes).
+        ' Entries that are not whole numbers and out-of-range entries both restore the graph's
+        ' current size for that box, while the size panel is open (the form also validates its
+        ' boxes when it closes).
         If Not PanelSize.Visible Then Return
-        If IsNumeric(sender.Text) Then
+        If Integer.TryParse(CStr(sender.Text), Nothing) Then
             If Convert.ToInt32(sender.Text) < 100 Or Convert.ToInt32(sender.Text) > 2000 Then
                 MsgBox("Please enter an integer between 100 and 2000.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Graph Size")
 
@@ -638,7 +640,8 @@ Partial Public Class frmMain
 
         ' This first bitmap only supplies a Graphics for measuring text; each row image is created
         ' inside the loop.
-        backgroundImage = New Bitmap(120, 20, Me.CreateGraphics)
+        Dim formGraphics As Graphics = Me.CreateGraphics
+        backgroundImage = New Bitmap(120, 20, formGraphics)
         lineGraphics = Graphics.FromImage(backgroundImage)
         linePen = New Pen(Color.Black, 3)
         textBrush = New SolidBrush(Color.Black)
@@ -655,7 +658,8 @@ Partial Public Class frmMain
         ' With a line count of zero no images are added, and the list stays empty after the Clear
         ' above.
         For i = 0 To CType(lines.LineCount - 1, Integer)
-            backgroundImage = New Bitmap(120, controlHeight, Me.CreateGraphics)
+            lineGraphics.Dispose()
+            backgroundImage = New Bitmap(120, controlHeight, formGraphics)
             lineGraphics = Graphics.FromImage(backgroundImage)
 
             ' The single pen is reused, so colour, width and style are all set again for each
@@ -690,6 +694,7 @@ Partial Public Class frmMain
         Next
 
         lineGraphics.Dispose()
+        formGraphics.Dispose()
         linePen.Dispose()
         textBrush.Dispose()
         textFont.Dispose()

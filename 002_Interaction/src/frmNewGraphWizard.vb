@@ -55,6 +55,7 @@ Public Class frmNewGraphWizard
         lblLoadStatus.Text = ""
 
         btnNext.Enabled = False
+        OpenFileDialog.FileName = ""
         OpenFileDialog.ShowDialog()
 
         If OpenFileDialog.FileName = "" Then
@@ -135,6 +136,7 @@ Public Class frmNewGraphWizard
                 Case Else
             End Select
         End If
+        g.Dispose()
     End Sub
 
     Private Sub DataLoadedSuccessfully()
@@ -326,7 +328,7 @@ Public Class frmNewGraphWizard
         If sender.Text.IndexOf("-") <> -1 Then
             If sender.Text.IndexOf("-") <> 0 Then
                 'only let - in first position
-                sender.Text = sender.Text.Substring(0, sender.Text.Length - 1)
+                sender.Text = sender.Text.Remove(sender.Text.IndexOf("-"), 1)
                 ' Setting Text resets the caret, so it is moved back to the end.
                 sender.SelectionStart = sender.Text.Length
             End If
@@ -384,6 +386,7 @@ Public Class frmNewGraphWizard
         End If
 
         CheckVarsAssigned()
+        g.Dispose()
     End Sub
     Private Sub CheckVarsAssigned()
         ' Covariates are optional. Next needs only the dependent, independent and moderator slots
@@ -426,6 +429,7 @@ Public Class frmNewGraphWizard
         End If
 
         CheckVarsAssigned()
+        g.Dispose()
     End Sub
 
     Private Sub btnModerator_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModerator.Click
@@ -459,6 +463,7 @@ Public Class frmNewGraphWizard
         End If
 
         CheckVarsAssigned()
+        g.Dispose()
     End Sub
 
     Private Sub btnCovariates_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCovariates.Click

@@ -87,8 +87,7 @@ Module modStats
 
         ' compute the significance of F for the ANOVA table:
         Dim PvalueF As Double = GetPval(t / MSE, PredictorCount, validCaseCount - PredictorCountStar)
-        ' Floors the p-value at 1e-9 so the report never shows 0 and the critical-F search below
-        ' always has a positive target.
+        ' Floors the p-value at 1e-9 so the report never shows 0.
         If PvalueF < 0.000000001 Then PvalueF = 0.000000001
         Dim SEestimate As Double = GetStandardErrorOfTheEstimate(MSE)
 
@@ -111,9 +110,8 @@ Module modStats
         ' f square = R2 / (1 - R2) and lambda = f square * n. For example, R2 = 0.20 and n = 100
         ' give 0.25 and 25.
         noncentralityParameter = effectSize * validCaseCount
-        ' The critical F is searched at the model's own floored p-value. Unless the floor applied,
-        ' it comes back close to the observed ratio t / MSE.
-        FvalueCritical = GetFcritical(PredictorCount, validCaseCount - PredictorCountStar, PvalueF)
+        ' The critical F is searched at the 0.05 significance level.
+        FvalueCritical = GetFcritical(PredictorCount, validCaseCount - PredictorCountStar, 0.05)
         FvalueNoncentral = GetNonCentralF(PredictorCount, validCaseCount - PredictorCountStar, noncentralityParameter, FvalueCritical)
         ' The noncentral z is turned into observed power through the normal curve, and Beta is its
         ' complement.

@@ -102,6 +102,40 @@ Public Class MainWindowTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub EachLineIsDrawnOverItsOwnRangeWhateverTheLinesBeforeIt()
+        MakeGraph()
+        Dim green As New List(Of Double)
+        Dim blue As Integer = 0
+        Run(Sub()
+                m.lines.AntiAlias = False
+                ' line 0 lies wholly below the y scale; line 1 runs from x 4 to 6, line 2 across the scale
+                Dim ends(,) As Double = {{0, 10, -20, -10}, {4, 6, 20, 30}, {0, 10, 40, 40}}
+                For i As Integer = 0 To 2
+                    m.lines(i) = ends(i, 0) : m.lines.XMax(i) = ends(i, 1) : m.lines.YMin(i) = ends(i, 2) : m.lines.YMax(i) = ends(i, 3)
+                Next
+                For Each axis As String In {"X-Axis", "Y-Axis"}
+                    SelectNode(axis & "\Scale")
+                    m.txtScaleMin.Text = "0"
+                    m.txtScaleMax.Text = If(axis = "X-Axis", "10", "50")
+                    m.txtScaleIncrement.Text = "2"
+                    Click(m, "btnApplyScale_Click")
+                Next
+                Dim image As Bitmap = m.Graph.Image
+                For px As Integer = m.chartArea.X + 1 To m.chartArea.X + m.chartArea.Size.Width - 1
+                    For py As Integer = m.chartArea.Y + 1 To m.chartArea.Y + m.chartArea.Size.Height - 1
+                        Dim c As Integer = image.GetPixel(px, py).ToArgb()
+                        If c = Color.Green.ToArgb() Then green.Add(10 * (px - m.xAxis.ScaleMinLoc) / (m.xAxis.ScaleMaxLoc - m.xAxis.ScaleMinLoc))
+                        If c = Color.Blue.ToArgb() Then blue += 1
+                    Next
+                Next
+            End Sub)
+        Assert.True(blue > 0)
+        Assert.NotEmpty(green)
+        Assert.InRange(green.Min(), 3.8, 4.2)
+        Assert.InRange(green.Max(), 5.8, 6.2)
+    End Sub
+
     Private Shared Sub Applies(ByVal path As String, ByVal change As Action, ByVal handler As String, ByVal check As Func(Of Boolean))
         SelectNode(path)
         change()
@@ -148,6 +182,20 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub ASizeThatIsNotAWholeNumberIsRefused()
+        MakeGraph()
+        Dim validating As New CancelEventArgs
+        Dim titles = RunModal(Sub()
+                                  SelectNode("Interaction Graph\Size")
+                                  m.txtWidth.Text = "150.5"
+                                  CallPrivate(m, "Size_Validating", m.txtWidth, validating)
+                              End Sub, Sub(f) Answer(f, "OK"))
+        Assert.Equal(New String() {"Graph Size"}, titles.ToArray())
+        Assert.True(validating.Cancel)
+        Assert.Equal(CStr(m.iGraph.Size.Width), m.txtWidth.Text)
+    End Sub
+
+    <Fact>
     Public Sub EditCommandsWorkOnTheFocusedTextBoxAndTheOutputIsKeptFromUnregisteredUsers()
         MakeGraph()
         Run(Sub()
@@ -166,6 +214,11 @@ Public Class MainWindowTests
                 Click(m, "MenuEditCut_Click")
                 Assert.Equal("wd", m.txtText.Text)
                 m.txtText.Select(1, 0)
+                Click(m, "MenuEditPaste_Click")
+                Assert.Equal("world", m.txtText.Text)
+                ' a picture on the clipboard is not pasted and leaves the selection
+                Clipboard.SetDataObject(New Bitmap(4, 4), False)
+                m.txtText.Select(0, 2)
                 Click(m, "MenuEditPaste_Click")
                 Assert.Equal("world", m.txtText.Text)
 
@@ -211,6 +264,18 @@ Public Class MainWindowTests
         Assert.Equal("Mean - 1 SD", m.legend(0))
         Assert.Equal(3, m.lines.LineCount)
         Assert.Equal(report, m.txtStatisticalOutput.Text)
+        ' a canvas that holds an object of any other type is refused
+        Dim list As ArrayList
+        Using s As New IO.FileStream(file, IO.FileMode.Open)
+            list = New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(s)
+        End Using
+        list.Add(New Version(1, 0))
+        Using s As New IO.FileStream(file, IO.FileMode.Create)
+            Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(s, list)
+        End Using
+        Dim titles As List(Of String) = Nothing
+        AsRegistered(Sub() titles = RunModal(Sub() CallPrivate(m, "FileOpenGraph", 1, file), Sub(f) Answer(f, "OK")))
+        Assert.Equal(New String() {"Open Graph Canvas"}, titles.ToArray())
     End Sub
 
     <Fact>
@@ -287,7 +352,12 @@ Public Class MainWindowTests
     <Fact>
     Public Sub ClosingAModifiedGraphAsksFirst()
         Dim keep As New CancelEventArgs
-        Run(Sub() SetField(m, "modified", True))
+        Run(Sub()
+                If Not m.Visible Then m.Show()
+                SetField(m, "modified", True)
+            End Sub)
+        Assert.Equal(New String() {"Exit"}, RunModal(Sub() Click(m, "MenuFileExit_Click"), Sub(f) Answer(f, "No")).ToArray())
+        Assert.True(m.Visible)
         Assert.Equal(New String() {"Exit"}, RunModal(Sub() CallPrivate(m, "frmMain_Closing", m, keep), Sub(f) Answer(f, "No")).ToArray())
         Assert.True(keep.Cancel)
         Dim leave As New CancelEventArgs

@@ -52,6 +52,9 @@ Public Class WizardTests
         Assert.True(xAxisCovers(0.37, 9.48))
         Assert.Contains("MODEL COEFFICIENTS", m.txtStatisticalOutput.Text)
         Assert.Contains("Simple Slope: REGISTRATION REQUIRED!", m.txtStatisticalOutput.Text)
+        ' power is found at the 0.05 level: the critical F of F(4, 34), computed outside the program
+        Dim critical As String = m.txtStatisticalOutput.Text.Split(CChar(vbLf)).First(Function(l) l.Contains("Critical F:"))
+        Assert.Equal(2.649894, CDbl(critical.Split(":"c)(1)), 4)
     End Sub
 
     Private Shared Function xAxisCovers(ByVal min As Double, ByVal max As Double) As Boolean
