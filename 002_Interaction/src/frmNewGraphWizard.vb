@@ -55,7 +55,6 @@ Public Class frmNewGraphWizard
         lblLoadStatus.Text = ""
 
         btnNext.Enabled = False
-        OpenFileDialog.FileName = ""
         OpenFileDialog.ShowDialog()
 
         If OpenFileDialog.FileName = "" Then

@@ -187,7 +187,7 @@ Public Class MainWindowTests
         Dim validating As New CancelEventArgs
         Dim titles = RunModal(Sub()
                                   SelectNode("Interaction Graph\Size")
-                                  m.txtWidth.Text = "150.5"
+                                  m.txtWidth.Text = "12.5"
                                   CallPrivate(m, "Size_Validating", m.txtWidth, validating)
                               End Sub, Sub(f) Answer(f, "OK"))
         Assert.Equal(New String() {"Graph Size"}, titles.ToArray())
