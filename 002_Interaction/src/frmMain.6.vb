@@ -424,6 +424,8 @@ Partial Public Class frmMain
                     End If
                 End If
             Next X
+            ' a line that never comes inside the y scale within the x scale is not drawn
+            If Not bStarted Then Continue For
 
             X = dblStartX - xAxis.ScaleMin
             X = X / (xAxis.ScaleMax - xAxis.ScaleMin)

@@ -109,8 +109,9 @@ Public Class MainWindowTests
         Dim blue As Integer = 0
         Run(Sub()
                 m.lines.AntiAlias = False
-                ' line 0 lies wholly below the y scale; line 1 runs from x 4 to 6, line 2 across the scale
-                Dim ends(,) As Double = {{0, 10, -20, -10}, {4, 6, 20, 30}, {0, 10, 40, 40}}
+                ' line 0 lies wholly below the y scale, line 1 runs from x 4 to 6, and line 2 comes
+                ' inside the y scale only beyond the x scale
+                Dim ends(,) As Double = {{0, 10, -20, -10}, {4, 6, 20, 30}, {0, 20, -40, 10}}
                 For i As Integer = 0 To 2
                     m.lines(i) = ends(i, 0) : m.lines.XMax(i) = ends(i, 1) : m.lines.YMin(i) = ends(i, 2) : m.lines.YMax(i) = ends(i, 3)
                 Next
@@ -130,7 +131,7 @@ Public Class MainWindowTests
                     Next
                 Next
             End Sub)
-        Assert.True(blue > 0)
+        Assert.Equal(0, blue)
         Assert.NotEmpty(green)
         Assert.InRange(green.Min(), 3.8, 4.2)
         Assert.InRange(green.Max(), 5.8, 6.2)
