@@ -183,13 +183,12 @@ Partial Public Class frmMain
             ' an 8 pixel margin.
             iMarkerLineWidth = 24
             For i = 0 To legend.ItemCount - 1
-                If 8 * lines.LineWidth(i) > iMarkerLineWidth Then iMarkerLineWidth = 8 * lines.LineWidth(i)
-            Next
-            For i = 0 To legend.ItemCount - 1
                 'draw the marker line
                 If 8 * lines.LineWidth(i) > iMarkerLineWidth Then
                     iMarkerLineWidth = 8 * lines.LineWidth(i)
                 End If
+            Next
+            For i = 0 To legend.ItemCount - 1
                 'compare the size of the string in the in loop to the current size
                 iTextSize = gr.MeasureString(CStr(legend.Item(i)), legend.ItemFont)
                 If iTextSize.Width + iMarkerLineWidth + 2 > iFnt Then
