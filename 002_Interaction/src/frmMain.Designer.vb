@@ -1,7 +1,6 @@
 Imports System.Data.SqlClient
 
 Imports Microsoft.Win32
-Imports Microsoft.Office
 
 
 Partial Public Class frmMain
