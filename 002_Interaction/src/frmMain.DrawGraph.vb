@@ -5,13 +5,13 @@ Partial Public Class frmMain
 
     Private Sub DrawGraph() 'sub to draw the graph
         Dim gr As Graphics 'used as a pointer to the bitmap graphic
-        Dim iGraphics As Bitmap 'used as a pointer to the bitmap image
+        Dim graphBitmap As Bitmap 'used as a pointer to the bitmap image
         Dim iBrush As Brush 'brush used to draw text and shapes
         ' The bitmap takes its resolution from the Graph control's graphics.
         Dim graphControlGraphics As Graphics = Graph.CreateGraphics
-        iGraphics = New Bitmap(iGraph.Size.Width, iGraph.Size.Height, graphControlGraphics) 'set the image to blank bitmap
+        graphBitmap = New Bitmap(iGraph.Size.Width, iGraph.Size.Height, graphControlGraphics) 'set the image to blank bitmap
         graphControlGraphics.Dispose()
-        gr = Graphics.FromImage(iGraphics) 'set the graphic to the blank image
+        gr = Graphics.FromImage(graphBitmap) 'set the graphic to the blank image
         iBrush = New SolidBrush(iGraph.BackColor)
         Dim iPen As Pen = New Pen(Color.Black, 1)
         Dim i, j, k, aint, bint, LeftInt, TopInt As Integer
@@ -22,14 +22,13 @@ Partial Public Class frmMain
 
         Dim sCon As Double
         Dim sSlope As Double
-        Dim X2 As Double
-        Dim y2 As Double
+        Dim xStep As Double
         Dim X, Y As Double
         Dim dblStartX, dblStartY, dblEndX, dblEndY As Double
 
         Dim fCString As String
         ' Tick length in pixels, also the gap between ticks and the scale labels.
-        Dim dblTitleOffset As Integer = 6
+        Dim tickLength As Integer = 6
 
         gr.Clear(Color.White) 'clear the screen
         gr.ResetTransform() 'clear any previous matrix translations
@@ -47,7 +46,7 @@ Partial Public Class frmMain
             iBrush = New SolidBrush(Color.Black)
             'test to see if we need to wrap the lables text. Get the size of the font first
             title.Size = gr.MeasureString(title.Text, title.Font)
-            If title.Size.Width > iGraphics.Width Then
+            If title.Size.Width > graphBitmap.Width Then
                 'need to wrap the text
                 Dim astr() As String
                 astr = title.Text.Split(" ")
@@ -55,12 +54,12 @@ Partial Public Class frmMain
                 For d As Integer = 0 To astr.Length - 1
                     Dim fs As SizeF
                     fs = gr.MeasureString(strManipulator & astr(d), title.Font)
-                    If fs.Width > iGraphics.Width Then
-                        gr.DrawString(Trim(strManipulator), title.Font, iBrush, Convert.ToInt32((iGraphics.Width - gr.MeasureString(Trim(strManipulator), title.Font).Width) / 2), 0)
+                    If fs.Width > graphBitmap.Width Then
+                        gr.DrawString(Trim(strManipulator), title.Font, iBrush, Convert.ToInt32((graphBitmap.Width - gr.MeasureString(Trim(strManipulator), title.Font).Width) / 2), 0)
                         ' The second line takes the rest of the text after the words already
                         ' fitted, and is not wrapped again however long it is.
                         strManipulator = title.Text.Substring(strManipulator.Length)
-                        gr.DrawString(Trim(strManipulator), title.Font, iBrush, Convert.ToInt32((iGraphics.Width - gr.MeasureString(Trim(strManipulator), title.Font).Width) / 2), title.Size.Height)
+                        gr.DrawString(Trim(strManipulator), title.Font, iBrush, Convert.ToInt32((graphBitmap.Width - gr.MeasureString(Trim(strManipulator), title.Font).Width) / 2), title.Size.Height)
                         ' Doubling the height reserves two lines so the y caption, legend and
                         ' chart area are laid out below both.
                         title.Size = New SizeF(title.Size.Width, title.Size.Height * 2)
@@ -70,7 +69,7 @@ Partial Public Class frmMain
                     End If
                 Next
             Else
-                gr.DrawString(title.Text, title.Font, New SolidBrush(Color.Black), Convert.ToInt32((iGraphics.Width - title.Size.Width) / 2), 0)
+                gr.DrawString(title.Text, title.Font, New SolidBrush(Color.Black), Convert.ToInt32((graphBitmap.Width - title.Size.Width) / 2), 0)
             End If
         End If
         'draw the x axis
@@ -88,7 +87,7 @@ Partial Public Class frmMain
                 aint = 0
             End If
 
-            If xAxis.Size.Width > (iGraphics.Width - aint) Then
+            If xAxis.Size.Width > (graphBitmap.Width - aint) Then
                 'need to wrap the text
                 Dim astr() As String
                 astr = xAxis.Text.Split(" ")
@@ -96,12 +95,12 @@ Partial Public Class frmMain
                 For d As Integer = 0 To astr.Length - 1
                     Dim fs As SizeF
                     fs = gr.MeasureString(strManipulator & astr(d), xAxis.Font)
-                    If fs.Width > (iGraphics.Width - aint) Then
+                    If fs.Width > (graphBitmap.Width - aint) Then
                         ' When wrapped, the first line sits two text heights above the bottom edge
                         ' and the rest one height above.
-                        gr.DrawString(Trim(strManipulator), xAxis.Font, iBrush, aint + Convert.ToInt32((iGraphics.Width - aint - gr.MeasureString(Trim(strManipulator), xAxis.Font).Width) / 2), iGraphics.Height - (xAxis.Size.Height * 2))
+                        gr.DrawString(Trim(strManipulator), xAxis.Font, iBrush, aint + Convert.ToInt32((graphBitmap.Width - aint - gr.MeasureString(Trim(strManipulator), xAxis.Font).Width) / 2), graphBitmap.Height - (xAxis.Size.Height * 2))
                         strManipulator = xAxis.Text.Substring(strManipulator.Length)
-                        gr.DrawString(Trim(strManipulator), xAxis.Font, iBrush, aint + Convert.ToInt32((iGraphics.Width - aint - gr.MeasureString(Trim(strManipulator), xAxis.Font).Width) / 2), iGraphics.Height - (xAxis.Size.Height))
+                        gr.DrawString(Trim(strManipulator), xAxis.Font, iBrush, aint + Convert.ToInt32((graphBitmap.Width - aint - gr.MeasureString(Trim(strManipulator), xAxis.Font).Width) / 2), graphBitmap.Height - (xAxis.Size.Height))
                         xAxis.Size = New SizeF(xAxis.Size.Width, xAxis.Size.Height * 2)
                         Exit For
                     Else
@@ -109,7 +108,7 @@ Partial Public Class frmMain
                     End If
                 Next
             Else
-                gr.DrawString(xAxis.Text, xAxis.Font, iBrush, aint + Convert.ToInt32((iGraphics.Width - aint - xAxis.Size.Width) / 2), iGraphics.Height - (xAxis.Size.Height))
+                gr.DrawString(xAxis.Text, xAxis.Font, iBrush, aint + Convert.ToInt32((graphBitmap.Width - aint - xAxis.Size.Width) / 2), graphBitmap.Height - (xAxis.Size.Height))
             End If
 
         End If
@@ -134,7 +133,7 @@ Partial Public Class frmMain
                 bint = 0
             End If
 
-            If yAxis.Size.Width > (iGraphics.Height - aint - bint) Then
+            If yAxis.Size.Width > (graphBitmap.Height - aint - bint) Then
                 'need to wrap the text
                 Dim astr() As String
                 astr = yAxis.Text.Split(" ")
@@ -143,11 +142,11 @@ Partial Public Class frmMain
                 For d As Integer = 0 To astr.Length - 1
                     Dim fs As SizeF
                     fs = gr.MeasureString(strManipulator & astr(d), yAxis.Font)
-                    If fs.Width > (iGraphics.Height - aint - bint) Then
+                    If fs.Width > (graphBitmap.Height - aint - bint) Then
                         ' The origin is moved to the lower end of the centred caption and rotated
                         ' -90 degrees so the text reads bottom to top; e.g. height 400, x caption
                         ' 20, title 30 and text 150 wide put the origin at y 280.
-                        gr.TranslateTransform(0, iGraphics.Height - aint - Convert.ToInt32(((iGraphics.Height - aint - bint) - gr.MeasureString(Trim(strManipulator), yAxis.Font).Width) / 2))
+                        gr.TranslateTransform(0, graphBitmap.Height - aint - Convert.ToInt32(((graphBitmap.Height - aint - bint) - gr.MeasureString(Trim(strManipulator), yAxis.Font).Width) / 2))
                         gr.RotateTransform(-90)
                         gr.DrawString(Trim(strManipulator), yAxis.Font, iBrush, 0, 0)
                         strManipulator = yAxis.Text.Substring(strManipulator.Length)
@@ -155,7 +154,7 @@ Partial Public Class frmMain
                         ' Transforms accumulate, so the rotation is cleared before the second line
                         ' is placed one text height to the right.
                         gr.ResetTransform()
-                        gr.TranslateTransform(yAxis.Size.Height, iGraphics.Height - aint - Convert.ToInt32(((iGraphics.Height - aint - bint) - gr.MeasureString(Trim(strManipulator), yAxis.Font).Width) / 2))
+                        gr.TranslateTransform(yAxis.Size.Height, graphBitmap.Height - aint - Convert.ToInt32(((graphBitmap.Height - aint - bint) - gr.MeasureString(Trim(strManipulator), yAxis.Font).Width) / 2))
                         gr.RotateTransform(-90)
                         gr.DrawString(Trim(strManipulator), yAxis.Font, iBrush, 0, 0)
                         yAxis.Size = New SizeF(yAxis.Size.Width, yAxis.Size.Height * 2)
@@ -166,7 +165,7 @@ Partial Public Class frmMain
                 Next
             Else
                 gr.ResetTransform()
-                gr.TranslateTransform(0, iGraphics.Height - aint - Convert.ToInt32(((iGraphics.Height - aint - bint) - yAxis.Size.Width) / 2))
+                gr.TranslateTransform(0, graphBitmap.Height - aint - Convert.ToInt32(((graphBitmap.Height - aint - bint) - yAxis.Size.Width) / 2))
                 gr.RotateTransform(-90)
                 gr.DrawString(yAxis.Text, yAxis.Font, iBrush, 0, 0)
             End If
@@ -201,19 +200,19 @@ Partial Public Class frmMain
             'determine the top coordinate
             If title.Visible And xAxis.Visible Then
                 legend.Y = title.Size.Height + iLegOffset
-                legend.Size = New SizeF(iFnt, (iGraphics.Height - title.Size.Height - xAxis.Size.Height - iLegOffset))
+                legend.Size = New SizeF(iFnt, (graphBitmap.Height - title.Size.Height - xAxis.Size.Height - iLegOffset))
             ElseIf title.Visible Then
                 legend.Y = title.Size.Height + iLegOffset
-                legend.Size = New SizeF(iFnt, (iGraphics.Height - title.Size.Height - iLegOffset))
+                legend.Size = New SizeF(iFnt, (graphBitmap.Height - title.Size.Height - iLegOffset))
             ElseIf xAxis.Visible Then
                 legend.Y = iLegOffset
-                legend.Size = New SizeF(iFnt, (iGraphics.Height - xAxis.Size.Height - iLegOffset))
+                legend.Size = New SizeF(iFnt, (graphBitmap.Height - xAxis.Size.Height - iLegOffset))
             Else
                 legend.Y = iLegOffset
-                legend.Size = New SizeF(iFnt, iGraphics.Height - iLegOffset)
+                legend.Size = New SizeF(iFnt, graphBitmap.Height - iLegOffset)
             End If
             'set the left cordinate
-            legend.X = iGraphics.Width - iFnt
+            legend.X = graphBitmap.Width - iFnt
             'draw the shape by setting the translation back
             gr.ResetTransform()
             gr.DrawString(legend.TitleText, legend.TitleFont, iBrush, legend.X + Convert.ToInt32((legend.Size.Width - gr.MeasureString(legend.TitleText, legend.TitleFont).Width) / 2), legend.Y)
@@ -275,33 +274,33 @@ Partial Public Class frmMain
         If yAxis.Visible Then
             ' Left edge of the chart: rotated y caption thickness, the scale label column and the
             ' 6 pixel tick length.
-            chartArea.X = yAxis.Size.Height + iFnt + dblTitleOffset
+            chartArea.X = yAxis.Size.Height + iFnt + tickLength
         Else
-            chartArea.X = iLegOffset + iFnt + dblTitleOffset
+            chartArea.X = iLegOffset + iFnt + tickLength
         End If
         'Find the width of the draw area based on whether or not it should be wrapped
         If yAxis.Visible And legend.Visible Then
             ' The width mirrors the left edge and leaves the legend width, or an 8 pixel margin,
             ' on the right.
-            i = iGraphics.Width - yAxis.Size.Height - legend.Size.Width - dblTitleOffset - iFnt
+            i = graphBitmap.Width - yAxis.Size.Height - legend.Size.Width - tickLength - iFnt
         ElseIf yAxis.Visible Then
-            i = iGraphics.Width - yAxis.Size.Height - iLegOffset - dblTitleOffset - iFnt
+            i = graphBitmap.Width - yAxis.Size.Height - iLegOffset - tickLength - iFnt
         ElseIf legend.Visible Then
-            i = iGraphics.Width - legend.Size.Width - iLegOffset - dblTitleOffset - iFnt
+            i = graphBitmap.Width - legend.Size.Width - iLegOffset - tickLength - iFnt
         Else
-            i = iGraphics.Width - iLegOffset - iLegOffset - dblTitleOffset - iFnt
+            i = graphBitmap.Width - iLegOffset - iLegOffset - tickLength - iFnt
         End If
 
         If xAxis.Visible And title.Visible Then
             ' Height left after the x caption, title, an 8 pixel margin, the tick length and one x
             ' scale label line plus 10 pixels.
-            chartArea.Size = New SizeF(i, iGraphics.Height - xAxis.Size.Height - title.Size.Height - iLegOffset - dblTitleOffset - (gr.MeasureString("0", xAxis.ScaleFont).Height + 10))
+            chartArea.Size = New SizeF(i, graphBitmap.Height - xAxis.Size.Height - title.Size.Height - iLegOffset - tickLength - (gr.MeasureString("0", xAxis.ScaleFont).Height + 10))
         ElseIf xAxis.Visible Then
-            chartArea.Size = New SizeF(i, iGraphics.Height - xAxis.Size.Height - iLegOffset - dblTitleOffset - (gr.MeasureString("0", xAxis.ScaleFont).Height + 10))
+            chartArea.Size = New SizeF(i, graphBitmap.Height - xAxis.Size.Height - iLegOffset - tickLength - (gr.MeasureString("0", xAxis.ScaleFont).Height + 10))
         ElseIf title.Visible Then
-            chartArea.Size = New SizeF(i, iGraphics.Height - title.Size.Height - iLegOffset - iLegOffset - dblTitleOffset - (gr.MeasureString("0", xAxis.ScaleFont).Height + 10))
+            chartArea.Size = New SizeF(i, graphBitmap.Height - title.Size.Height - iLegOffset - iLegOffset - tickLength - (gr.MeasureString("0", xAxis.ScaleFont).Height + 10))
         Else
-            chartArea.Size = New SizeF(i, iGraphics.Height - iLegOffset - iLegOffset - dblTitleOffset - (gr.MeasureString("0", xAxis.ScaleFont).Height + 10))
+            chartArea.Size = New SizeF(i, graphBitmap.Height - iLegOffset - iLegOffset - tickLength - (gr.MeasureString("0", xAxis.ScaleFont).Height + 10))
         End If
         'draw the area
         iBrush = New SolidBrush(chartArea.BackColor)
@@ -334,11 +333,11 @@ Partial Public Class frmMain
         iBrush = New SolidBrush(Color.Black)
         For k = 0 To j - 1
             'put in the ticks
-            gr.DrawLine(iPen, i, chartArea.Y + chartArea.Size.Height, i, chartArea.Y + chartArea.Size.Height + dblTitleOffset)
+            gr.DrawLine(iPen, i, chartArea.Y + chartArea.Size.Height, i, chartArea.Y + chartArea.Size.Height + tickLength)
             'draw the caption to the columns
             aint = i - gr.MeasureString(FormatNumber(X, xAxis.ScaleNumberOfDecimals, TriState.True, TriState.False, TriState.False), xAxis.ScaleFont).Width / 2
             ' Each label is centred under its tick.
-            gr.DrawString(FormatNumber(X, xAxis.ScaleNumberOfDecimals, TriState.True, TriState.False, TriState.False), xAxis.ScaleFont, iBrush, aint, chartArea.Y + chartArea.Size.Height + dblTitleOffset + 2)
+            gr.DrawString(FormatNumber(X, xAxis.ScaleNumberOfDecimals, TriState.True, TriState.False, TriState.False), xAxis.ScaleFont, iBrush, aint, chartArea.Y + chartArea.Size.Height + tickLength + 2)
             'incriment x offset
             X = X + xAxis.ScaleIncrement
             ' After the loop this holds the pixel of the last tick, which the plotting uses as the
@@ -359,9 +358,9 @@ Partial Public Class frmMain
         iBrush = New SolidBrush(Color.Black)
         For k = 0 To j - 1
             'put in the ticks
-            gr.DrawLine(iPen, chartArea.X - dblTitleOffset, i, chartArea.X, i)
+            gr.DrawLine(iPen, chartArea.X - tickLength, i, chartArea.X, i)
             'draw the caption to the rows
-            LeftInt = chartArea.X - dblTitleOffset - gr.MeasureString(FormatNumber(Y, yAxis.ScaleNumberOfDecimals, TriState.True, TriState.False, TriState.False), yAxis.ScaleFont).Width
+            LeftInt = chartArea.X - tickLength - gr.MeasureString(FormatNumber(Y, yAxis.ScaleNumberOfDecimals, TriState.True, TriState.False, TriState.False), yAxis.ScaleFont).Width
             ' Each label is centred on its tick using the height of "0".
             gr.DrawString(FormatNumber(Y, yAxis.ScaleNumberOfDecimals, TriState.True, TriState.False, TriState.False), yAxis.ScaleFont, iBrush, LeftInt, i - gr.MeasureString("0", yAxis.ScaleFont).Height / 2)
             'incriment the y coordinate
@@ -390,12 +389,12 @@ Partial Public Class frmMain
             bStarted = False
             ' Data units per pixel along the x axis, so the walk below samples once per pixel;
             ' e.g. a 0 to 100 scale over 400 pixels gives 0.25.
-            y2 = (xAxis.ScaleMax - xAxis.ScaleMin) / (xAxis.ScaleMaxLoc - xAxis.ScaleMinLoc)
+            xStep = (xAxis.ScaleMax - xAxis.ScaleMin) / (xAxis.ScaleMaxLoc - xAxis.ScaleMinLoc)
 
             ' Walks X one pixel's worth at a time over the part of the line inside the x scale. The
             ' start is the first sample inside the y scale. The end is the last sample before the
             ' line leaves the scale, pulled back half a step, or the last sample if it never leaves.
-            For X = Math.Max(CDbl(lines(i)), CDbl(xAxis.ScaleMin)) To Math.Min(CDbl(lines.XMax(i)), CDbl(xAxis.ScaleMax)) Step y2
+            For X = Math.Max(CDbl(lines(i)), CDbl(xAxis.ScaleMin)) To Math.Min(CDbl(lines.XMax(i)), CDbl(xAxis.ScaleMax)) Step xStep
                 Y = (sSlope * X) + sCon
                 'first point?
                 If Not bStarted Then
@@ -409,13 +408,13 @@ Partial Public Class frmMain
                     dblEndX = X
                     'increase the scale to where it finds out of bounds
                     If Y < yAxis.ScaleMin Then
-                        X = X - y2 / 2
+                        X = X - xStep / 2
                         Y = (sSlope * X) + sCon
                         dblEndY = Y
                         dblEndX = X
                         Exit For
                     ElseIf Y > yAxis.ScaleMax Then
-                        X = X - y2 / 2
+                        X = X - xStep / 2
                         Y = (sSlope * X) + sCon
                         dblEndY = Y
                         dblEndX = X
@@ -434,8 +433,8 @@ Partial Public Class frmMain
 
             'calculate next X coordinate
             X = dblEndX - xAxis.ScaleMin
-            X2 = (X / (xAxis.ScaleMax - xAxis.ScaleMin))
-            bint = xAxis.ScaleMinLoc + (X2 * (xAxis.ScaleMaxLoc - xAxis.ScaleMinLoc))
+            X = X / (xAxis.ScaleMax - xAxis.ScaleMin)
+            bint = xAxis.ScaleMinLoc + (X * (xAxis.ScaleMaxLoc - xAxis.ScaleMinLoc))
 
             'CALCULATE CURRENT Y-COORDINATE OF LINE
             X = dblStartY - yAxis.ScaleMin
@@ -479,7 +478,7 @@ Partial Public Class frmMain
         ' The control now holds the bitmap, so only the graphics object and the bitmap it
         ' replaced are disposed here.
         Dim previousImage As Image = Graph.Image
-        Graph.Image = iGraphics 'draw to the screen
+        Graph.Image = graphBitmap 'draw to the screen
         If Not previousImage Is Nothing Then previousImage.Dispose()
         'clean up object pointers
         gr.Dispose()
