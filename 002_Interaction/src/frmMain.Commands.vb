@@ -9,7 +9,7 @@ Imports System.Drawing.Imaging
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Dim a As Integer
+    Dim printPosition As Integer
 
     Public Sub DefaultGraphSetup()
         iGraph.BackColor = System.Drawing.Color.White
@@ -98,7 +98,7 @@ Partial Public Class frmMain
             Text = Text & " unregistered"
             MenuHelpRegisterNow.Visible = True
         End If
-        SetCondition(0)
+        SetCondition(ProcessConditions.Ready)
         LoadTree()
         HidePanels()
         TabControl.Visible = False
@@ -135,7 +135,7 @@ Partial Public Class frmMain
 
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
         'ignore the hotkey messages
-        If m.Msg <> 786 Then
+        If m.Msg <> WM_HOTKEY Then
             MyBase.WndProc(m)
         End If
     End Sub
@@ -332,14 +332,14 @@ Partial Public Class frmMain
             Dim stringFormat As New StringFormat(StringFormatFlags.LineLimit)
             Dim charsFitted As Integer
             Dim linesFilled As Integer
-            e.Graphics.MeasureString(Mid(txtStatisticalOutput.Text, a + 1), virtualFont, New SizeF(pageWidth, pageHeight), stringFormat, charsFitted, linesFilled)
-            e.Graphics.DrawString(Mid(txtStatisticalOutput.Text, a + 1), virtualFont, Brushes.Black, rect, stringFormat)
-            a = a + charsFitted
-            If a < txtStatisticalOutput.Text.Length Then
+            e.Graphics.MeasureString(Mid(txtStatisticalOutput.Text, printPosition + 1), virtualFont, New SizeF(pageWidth, pageHeight), stringFormat, charsFitted, linesFilled)
+            e.Graphics.DrawString(Mid(txtStatisticalOutput.Text, printPosition + 1), virtualFont, Brushes.Black, rect, stringFormat)
+            printPosition = printPosition + charsFitted
+            If printPosition < txtStatisticalOutput.Text.Length Then
                 e.HasMorePages = True
             Else
                 e.HasMorePages = False
-                a = 0
+                printPosition = 0
             End If
         Catch x As Exception
             'if there was an erros, tell the user about it
@@ -475,11 +475,11 @@ Partial Public Class frmMain
 
     Private Sub NewInteractionGraph()
         'make frmNewGraphWizard
-        Dim nn As New frmNewGraphWizard
+        Dim wizard As New frmNewGraphWizard
         'if the current graph is modified, and they don't want to close it, don't close it
         If modified Then
             If MsgBox("The current graph has been modified. Do you want to create a new graph without saving these changes?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "New Graph") = MsgBoxResult.No Then
-                nn.Dispose()
+                wizard.Dispose()
                 Return
             End If
         End If
@@ -487,29 +487,29 @@ Partial Public Class frmMain
         TabControl.Visible = False
         modified = False
         ResetAllGlobalVariables()
-        nn.ShowDialog()
+        wizard.ShowDialog()
     End Sub
 
-    Private Sub EnableForm(ByVal e As Boolean)
-        MenuFileNew.Enabled = e
-        MenuFileOpen.Enabled = e
-        MenuFileSave.Enabled = e
-        MenuFileExportGraph.Enabled = e
-        MenuFilePrintStatisticalOutput.Enabled = e
-        MenuFileExit.Enabled = e
-        MenuEditCut.Enabled = e
-        MenuEditCopy.Enabled = e
-        MenuEditPaste.Enabled = e
-        MenuEditDelete.Enabled = e
+    Private Sub EnableForm(ByVal enable As Boolean)
+        MenuFileNew.Enabled = enable
+        MenuFileOpen.Enabled = enable
+        MenuFileSave.Enabled = enable
+        MenuFileExportGraph.Enabled = enable
+        MenuFilePrintStatisticalOutput.Enabled = enable
+        MenuFileExit.Enabled = enable
+        MenuEditCut.Enabled = enable
+        MenuEditCopy.Enabled = enable
+        MenuEditPaste.Enabled = enable
+        MenuEditDelete.Enabled = enable
         MenuViewInteractionGraph.Enabled = False
         MenuViewInteractionGraph.Checked = False
         MenuViewStatisticalOutput.Enabled = False
         MenuViewStatisticalOutput.Checked = False
-        MenuHelpOnlineHelp.Enabled = e
-        MenuHelpAbout.Enabled = e
-        Dim f As Integer
-        For f = 0 To ToolBar.Buttons.Count - 1
-            ToolBar.Buttons(f).Enabled = e
+        MenuHelpOnlineHelp.Enabled = enable
+        MenuHelpAbout.Enabled = enable
+        Dim i As Integer
+        For i = 0 To ToolBar.Buttons.Count - 1
+            ToolBar.Buttons(i).Enabled = enable
         Next
     End Sub
 
@@ -517,7 +517,7 @@ Partial Public Class frmMain
         EnableForm(False)
         'set the modal right
         Select Case c
-            Case 0
+            Case ProcessConditions.Ready
                 MenuFileNew.Enabled = True
                 MenuFileOpen.Enabled = True
                 MenuFileExit.Enabled = True

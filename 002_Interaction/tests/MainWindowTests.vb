@@ -310,7 +310,7 @@ Public Class MainWindowTests
                          Run(Sub() RemoveHandler m.PrintDocument.PrintPage, counter)
                      End Sub)
         Assert.True(pages > 1)
-        Assert.Equal(0, Field(m, "a"))
+        Assert.Equal(0, Field(m, "printPosition"))
     End Sub
 
     <Fact>
