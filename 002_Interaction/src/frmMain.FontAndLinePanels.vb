@@ -208,7 +208,7 @@ Partial Public Class frmMain
 
     Private Sub PopulateImageListFonts()
         Dim brush As SolidBrush = New SolidBrush(Color.Black)
-        Dim imLegendLayout As Bitmap
+        Dim previewImage As Bitmap
         Dim oFont As Font
         Dim g As Graphics
         ImageListFonts.Images.Clear()
@@ -216,42 +216,42 @@ Partial Public Class frmMain
         ' scale them.
         ImageListFonts.ImageSize = New Size(112, 16)
         ' Passing the form's Graphics gives each bitmap the screen's resolution.
-        imLegendLayout = New Bitmap(112, 16, Me.CreateGraphics)
-        g = Graphics.FromImage(imLegendLayout)
+        previewImage = New Bitmap(112, 16, Me.CreateGraphics)
+        g = Graphics.FromImage(previewImage)
         oFont = New Font("Arial", 8.25, FontStyle.Regular)
         ' Every preview uses 8.25 pt regular, so only the family differs between rows.
         g.DrawString("Arial", oFont, brush, 0, 0)
-        ImageListFonts.Images.Add(imLegendLayout)
-        imLegendLayout = New Bitmap(112, 16, Me.CreateGraphics)
-        g = Graphics.FromImage(imLegendLayout)
+        ImageListFonts.Images.Add(previewImage)
+        previewImage = New Bitmap(112, 16, Me.CreateGraphics)
+        g = Graphics.FromImage(previewImage)
         oFont = New Font("Courier New", 8.25, FontStyle.Regular)
         g.DrawString("Courier New", oFont, brush, 0, 0)
-        ImageListFonts.Images.Add(imLegendLayout)
-        imLegendLayout = New Bitmap(112, 16, Me.CreateGraphics)
-        g = Graphics.FromImage(imLegendLayout)
+        ImageListFonts.Images.Add(previewImage)
+        previewImage = New Bitmap(112, 16, Me.CreateGraphics)
+        g = Graphics.FromImage(previewImage)
         oFont = New Font("Georgia", 8.25, FontStyle.Regular)
         g.DrawString("Georgia", oFont, brush, 0, 0)
-        ImageListFonts.Images.Add(imLegendLayout)
-        imLegendLayout = New Bitmap(112, 16, Me.CreateGraphics)
-        g = Graphics.FromImage(imLegendLayout)
+        ImageListFonts.Images.Add(previewImage)
+        previewImage = New Bitmap(112, 16, Me.CreateGraphics)
+        g = Graphics.FromImage(previewImage)
         oFont = New Font("Impact", 8.25, FontStyle.Regular)
         g.DrawString("Impact", oFont, brush, 0, 0)
-        ImageListFonts.Images.Add(imLegendLayout)
-        imLegendLayout = New Bitmap(112, 16, Me.CreateGraphics)
-        g = Graphics.FromImage(imLegendLayout)
+        ImageListFonts.Images.Add(previewImage)
+        previewImage = New Bitmap(112, 16, Me.CreateGraphics)
+        g = Graphics.FromImage(previewImage)
         oFont = New Font("Tahoma", 8.25, FontStyle.Regular)
         g.DrawString("Tahoma", oFont, brush, 0, 0)
-        ImageListFonts.Images.Add(imLegendLayout)
-        imLegendLayout = New Bitmap(112, 16, Me.CreateGraphics)
-        g = Graphics.FromImage(imLegendLayout)
+        ImageListFonts.Images.Add(previewImage)
+        previewImage = New Bitmap(112, 16, Me.CreateGraphics)
+        g = Graphics.FromImage(previewImage)
         oFont = New Font("Times New Roman", 8.25, FontStyle.Regular)
         g.DrawString("Times New Roman", oFont, brush, 0, 0)
-        ImageListFonts.Images.Add(imLegendLayout)
-        imLegendLayout = New Bitmap(112, 16, Me.CreateGraphics)
-        g = Graphics.FromImage(imLegendLayout)
+        ImageListFonts.Images.Add(previewImage)
+        previewImage = New Bitmap(112, 16, Me.CreateGraphics)
+        g = Graphics.FromImage(previewImage)
         oFont = New Font("Verdana", 8.25, FontStyle.Regular)
         g.DrawString("Verdana", oFont, brush, 0, 0)
-        ImageListFonts.Images.Add(imLegendLayout)
+        ImageListFonts.Images.Add(previewImage)
         g.Dispose()
         brush.Dispose()
         oFont.Dispose()
@@ -263,40 +263,40 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub SetupILStylePanel()
         Dim pen As Pen = New Pen(Color.Black, 3)
-        Dim imLegendLayout As Bitmap
+        Dim previewImage As Bitmap
         Dim g As Graphics
         ' style-0
-        imLegendLayout = New Bitmap(80, 10, Me.CreateGraphics)
-        g = Graphics.FromImage(imLegendLayout)
+        previewImage = New Bitmap(80, 10, Me.CreateGraphics)
+        g = Graphics.FromImage(previewImage)
         pen.DashStyle = DashStyle.Solid
         ' An 80 by 10 bitmap has pixel columns 0 to 79. A 3 px pen centred on row 4 covers rows 3
         ' to 5.
         g.DrawLine(pen, 0, 4, 79, 4)
-        lblILStyle0.Image = imLegendLayout
+        lblILStyle0.Image = previewImage
         ' style-1
-        imLegendLayout = New Bitmap(80, 10, Me.CreateGraphics)
-        g = Graphics.FromImage(imLegendLayout)
+        previewImage = New Bitmap(80, 10, Me.CreateGraphics)
+        g = Graphics.FromImage(previewImage)
         pen.DashStyle = DashStyle.Dash
         g.DrawLine(pen, 0, 4, 79, 4)
-        lblILStyle1.Image = imLegendLayout
+        lblILStyle1.Image = previewImage
         ' style-2
-        imLegendLayout = New Bitmap(80, 10, Me.CreateGraphics)
-        g = Graphics.FromImage(imLegendLayout)
+        previewImage = New Bitmap(80, 10, Me.CreateGraphics)
+        g = Graphics.FromImage(previewImage)
         pen.DashStyle = DashStyle.Dot
         g.DrawLine(pen, 0, 4, 79, 4)
-        lblILStyle2.Image = imLegendLayout
+        lblILStyle2.Image = previewImage
         ' style-3
-        imLegendLayout = New Bitmap(80, 10, Me.CreateGraphics)
-        g = Graphics.FromImage(imLegendLayout)
+        previewImage = New Bitmap(80, 10, Me.CreateGraphics)
+        g = Graphics.FromImage(previewImage)
         pen.DashStyle = DashStyle.DashDot
         g.DrawLine(pen, 0, 4, 79, 4)
-        lblILStyle3.Image = imLegendLayout
+        lblILStyle3.Image = previewImage
         ' style-4
-        imLegendLayout = New Bitmap(80, 10, Me.CreateGraphics)
-        g = Graphics.FromImage(imLegendLayout)
+        previewImage = New Bitmap(80, 10, Me.CreateGraphics)
+        g = Graphics.FromImage(previewImage)
         pen.DashStyle = DashStyle.DashDotDot
         g.DrawLine(pen, 0, 4, 79, 4)
-        lblILStyle4.Image = imLegendLayout
+        lblILStyle4.Image = previewImage
         ' depending on the selected line's style, display it in the current box
         ' also set tag value of selected style
         Select Case lines.LineStyle(cboILStyle.SelectedIndex)
@@ -332,34 +332,30 @@ Partial Public Class frmMain
         ' Index is -1 when there is no item to draw, so nothing is painted then.
         If e.Index > -1 Then
             e.DrawBackground()
-            Dim rect As System.Drawing.Rectangle = e.Bounds
             ' The colour and style combos read the same image list, so line N shows the same
             ' picture in both.
-            e.Graphics.DrawImage(ImageListInteractionLines.Images.Item(e.Index), rect)
+            e.Graphics.DrawImage(ImageListInteractionLines.Images.Item(e.Index), e.Bounds)
         End If
     End Sub
 
     Private Sub cboILStyle_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles cboILStyle.DrawItem
         If e.Index > -1 Then
             e.DrawBackground()
-            Dim rect As System.Drawing.Rectangle = e.Bounds
-            e.Graphics.DrawImage(ImageListInteractionLines.Images.Item(e.Index), rect)
+            e.Graphics.DrawImage(ImageListInteractionLines.Images.Item(e.Index), e.Bounds)
         End If
     End Sub
 
     Private Sub cboLegendItemText_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles cboLegendItemText.DrawItem
         If e.Index > -1 Then
             e.DrawBackground()
-            Dim rect As System.Drawing.Rectangle = e.Bounds
-            e.Graphics.DrawImage(ImageListInteractionLines.Images.Item(e.Index), rect)
+            e.Graphics.DrawImage(ImageListInteractionLines.Images.Item(e.Index), e.Bounds)
         End If
     End Sub
 
     Private Sub cboFont_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles cboFont.DrawItem
         If e.Index > -1 Then
             e.DrawBackground()
-            Dim rect As System.Drawing.Rectangle = e.Bounds
-            e.Graphics.DrawImage(ImageListFonts.Images.Item(e.Index), rect)
+            e.Graphics.DrawImage(ImageListFonts.Images.Item(e.Index), e.Bounds)
         End If
     End Sub
 

@@ -301,7 +301,7 @@ Partial Public Class frmMain
     Private Sub EditCut()
         If Not IsNothing(currentTextBox) Then
             ' Passing False means the clipboard data is not kept after the application exits.
-            Clipboard.SetDataObject(CType(currentTextBox.SelectedText, Object), False)
+            Clipboard.SetDataObject(currentTextBox.SelectedText, False)
             EditDelete()
         End If
     End Sub
@@ -309,7 +309,7 @@ Partial Public Class frmMain
     Private Sub EditCopy()
         If Not IsNothing(currentTextBox) Then
             ' Passing False means the clipboard data is not kept after the application exits.
-            Clipboard.SetDataObject(CType(currentTextBox.SelectedText, Object), False)
+            Clipboard.SetDataObject(currentTextBox.SelectedText, False)
         End If
     End Sub
 
@@ -349,14 +349,11 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub Checkbox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkAntialias.CheckedChanged, chkBorder.CheckedChanged, chkVisibility.CheckedChanged
-        Dim control As Object
-
         ' Sender is late-bound, and dispatch goes by control name, so renaming a checkbox silently
         ' stops its Apply button from enabling.
-        control = sender.Name
 
         ' Enable the button
-        Select Case control
+        Select Case sender.Name
             Case "chkBorder"
                 btnApplyBorder.Enabled = True
             Case "chkAntialias"
@@ -657,7 +654,7 @@ Partial Public Class frmMain
 
         ' With a line count of zero no images are added, and the list stays empty after the Clear
         ' above.
-        For i = 0 To CType(lines.LineCount - 1, Integer)
+        For i = 0 To lines.LineCount - 1
             lineGraphics.Dispose()
             backgroundImage = New Bitmap(120, controlHeight, formGraphics)
             lineGraphics = Graphics.FromImage(backgroundImage)
@@ -665,7 +662,7 @@ Partial Public Class frmMain
             ' The single pen is reused, so colour, width and style are all set again for each
             ' line.
             linePen.Color = lines.LineColor(i)
-            linePen.Width = CType(lines.LineWidth(i), Single)
+            linePen.Width = lines.LineWidth(i)
 
             ' Only style codes 0 to 4 are mapped. Any other value keeps the dash style from the
             ' previous line, because the pen is reused.
