@@ -43,7 +43,6 @@ Public Class frmNewGraphWizard
         Dim DisplayName, h As String
         Dim g As Graphics
         Dim LenFile, x As Short
-        Dim strsz As New SizeF
 
         g = lblFile.CreateGraphics
 
@@ -297,9 +296,9 @@ Public Class frmNewGraphWizard
 
     ''' <summary>
     ''' Accepts digits, control keys, one "." and one "-". Where the minus may sit is enforced in
-    ''' NumbersOnly2.
+    ''' txtMissing_TextChanged.
     ''' </summary>
-    Private Sub NumbersOnly1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMissing.KeyPress
+    Private Sub txtMissing_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMissing.KeyPress
         If Char.IsControl(e.KeyChar) = False And Char.IsDigit(e.KeyChar) = False _
         Then
             If e.KeyChar = "." Then
@@ -321,9 +320,7 @@ Public Class frmNewGraphWizard
 
     End Sub
 
-    Private Sub NumbersOnly2(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMissing.TextChanged
-        Dim CharRemainsAvailableForManipulation As Boolean = False
-
+    Private Sub txtMissing_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMissing.TextChanged
         If sender.Text.IndexOf("-") <> -1 Then
             If sender.Text.IndexOf("-") <> 0 Then
                 'only let - in first position
@@ -335,7 +332,7 @@ Public Class frmNewGraphWizard
     End Sub
 
 
-    Private Sub NumbersOnly3(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtMissing.Validating
+    Private Sub txtMissing_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtMissing.Validating
         'restore the default value if the entry is not a number
 
         If Not IsNumeric(sender.Text) Then
