@@ -5,30 +5,30 @@
 Public Class frmAbout
 
     '--- Create new graphics objects for scrolling ------------------------------
-    Dim g As Graphics                                    'A graphics object
+    Dim outGraphics As Graphics
     ''' <summary>
-    ''' g2 draws each frame into the off-screen bitmap bit, and g then copies the finished frame to
-    ''' picOut in one step, so no half-drawn frame is shown.
+    ''' frameGraphics draws each frame into the off-screen bitmap frame, and outGraphics then copies
+    ''' the finished frame to picOut in one step, so no half-drawn frame is shown.
     ''' </summary>
-    Dim g2 As Graphics                                   'A second graphics object
-    Dim g3 As Graphics                                   'A third graphics object
-    Dim bit As Bitmap                                    'A bitmap object
+    Dim frameGraphics As Graphics
+    Dim creditsGraphics As Graphics
+    Dim frame As Bitmap
     ''' <summary>
     ''' Holds all the credit text; its 235-pixel height sets how long one scroll cycle lasts.
     ''' </summary>
-    Dim bit2 As Bitmap                                   'A second bitmap object
-    Dim f As New Font("Tahoma", 7, FontStyle.Bold)       'Create a font
-    Dim f2 As New Font("Tahoma", 7, FontStyle.Regular)   'for the scrollers
-    Dim b As New SolidBrush(Color.FromArgb(156, 156, 156)) 'Create a brush
+    Dim credits As Bitmap
+    Dim boldFont As New Font("Tahoma", 7, FontStyle.Bold)
+    Dim regularFont As New Font("Tahoma", 7, FontStyle.Regular) 'for the scrollers
+    Dim textBrush As New SolidBrush(Color.FromArgb(156, 156, 156))
     Dim s As String                                      'Used to set scrolling text
     ''' <summary>
     ''' Frame index into picSource, always 0 to 7.
     ''' </summary>
-    Dim i As Integer                                     'Used in scrolling
+    Dim frameIndex As Integer                            'Used in scrolling
     ''' <summary>
-    ''' Top row of the 25-pixel credit window in bit2, always 0 to 209.
+    ''' Top row of the 25-pixel credit window in credits, always 0 to 209.
     ''' </summary>
-    Dim j As Integer                                     'Used in scrolling
+    Dim creditsTop As Integer                            'Used in scrolling
     '----------------------------------------------------------------------------
 
     Private Sub Timer_Elapsed( _
@@ -43,7 +43,7 @@ Public Class frmAbout
 
         'Parameter 1 - Source Bitmap : (Source X,Source Y)-(Source X2,Source Y2)
 
-        'Parameter 2 - Destination on g2
+        'Parameter 2 - Destination on frameGraphics
         'Format:      new rectangle(Location(upper left): X,Y ; Size : X2,Y2)
 
         On Error Resume Next
@@ -51,26 +51,27 @@ Public Class frmAbout
         'Next, draw the scrolling rectangle (locations are relative to source!!
         'Draw Source Bitmap on destination bitmap using source :  = (destination x,destination y)
         'Parameter 1 - Source Bitmap : (Source X,Source Y)-(Source X2,Source Y2)
-        g2.DrawImage(picSource.Image, New Rectangle(0, 0, 300, 150), New Rectangle(0, i * 150, 300, 150), GraphicsUnit.Pixel)
+        frameGraphics.DrawImage(picSource.Image, New Rectangle(0, 0, 300, 150), New Rectangle(0, frameIndex * 150, 300, 150), GraphicsUnit.Pixel)
 
         '--- Blit the scrolling box over the image -----------------------------'
         'This draws the scrolling bitmap.
         'Draw Source Bitmap on destination bitmap using source :  = (destination x,destination y)
         'Parameter 1 - Source Bitmap : (Source X,Source Y)-(Source X2,Source Y2)
-        g2.DrawImage(bit2, New Rectangle(0, 120, 300, 25), New Rectangle(0, j, 300, 25), GraphicsUnit.Pixel)
+        frameGraphics.DrawImage(credits, New Rectangle(0, 120, 300, 25), New Rectangle(0, creditsTop, 300, 25), GraphicsUnit.Pixel)
 
         '--- Blit the scrolling bitmap from memory into the display picturebox --'
         'Draw Source Bitmap on destination bitmap using source :  = (destination x,destination y)
         'Parameter 1 - Source Bitmap : (Source X,Source Y)-(Source X2,Source Y2)
-        g.DrawImage(bit, New Rectangle(0, 0, 300, 150), New Rectangle(0, 0, 300, 150), GraphicsUnit.Pixel)
+        outGraphics.DrawImage(frame, New Rectangle(0, 0, 300, 150), New Rectangle(0, 0, 300, 150), GraphicsUnit.Pixel)
 
         '--- Increment the counter to the next stripe --------------------------'
-        i = i + 1
-        ' picSource is 1200 pixels tall, eight frames of 150 each; i = 3 shows rows 450 to 599.
-        If i = 8 Then i = 0
-        j = j + 1
-        ' Wraps at 235 - 25 = 210, so the window never reads past the bottom of bit2.
-        If j = bit2.Height - 25 Then j = 0
+        frameIndex = frameIndex + 1
+        ' picSource is 1200 pixels tall, eight frames of 150 each; frameIndex = 3 shows rows 450 to
+        ' 599.
+        If frameIndex = 8 Then frameIndex = 0
+        creditsTop = creditsTop + 1
+        ' Wraps at 235 - 25 = 210, so the window never reads past the bottom of credits.
+        If creditsTop = credits.Height - 25 Then creditsTop = 0
 
     End Sub
 
@@ -82,13 +83,14 @@ Public Class frmAbout
 
         On Error Resume Next
         '--- Set up the display grapphic ---------------------------------------'
-        g = Me.picOut.CreateGraphics
-        ' bit must exist before the first tick, because Elapsed draws into it through g2.
-        bit = New Bitmap(300, 150, g)
-        g2 = Graphics.FromImage(bit) '--- Create a graphics object -- bit ----'
+        outGraphics = Me.picOut.CreateGraphics
+        ' frame must exist before the first tick, because Elapsed draws into it through
+        ' frameGraphics.
+        frame = New Bitmap(300, 150, outGraphics)
+        frameGraphics = Graphics.FromImage(frame) '--- Create a graphics object -- frame ----'
 
-        ' Must run after g is set, since bit2 takes its resolution from g, and before the timer
-        ' starts, since Elapsed reads bit2.Height.
+        ' Must run after outGraphics is set, since credits takes its resolution from outGraphics, and
+        ' before the timer starts, since Elapsed reads credits.Height.
         Call SetupScrollBitmap()
 
         '--- Start the scroll --------------------------------------------------'
@@ -99,43 +101,43 @@ Public Class frmAbout
     Private Sub SetupScrollBitmap()
         'This Sub sets up the scroll bitmap and text
 
-        j = 0
+        creditsTop = 0
 
         '--- Draw all the text -------------------------------------------------'
-        bit2 = New Bitmap(300, 235, g) 'Create a bitmap object
-        g3 = Graphics.FromImage(bit2) 'Create a graphics object -- bit2
+        credits = New Bitmap(300, 235, outGraphics) 'Create a bitmap object
+        creditsGraphics = Graphics.FromImage(credits) 'Create a graphics object -- credits
 
         s = "Version " & Application.ProductVersion.Substring(0, Application.ProductVersion.LastIndexOf("."))
         If Not (Registered) Then
             s = s & "  UNREGISTERED"
         End If
-        ' Lines sit between y 25 and 195; a new line must stay inside bit2's 235 rows or it is cut
+        ' Lines sit between y 25 and 195; a new line must stay inside the 235 rows of credits or it is cut
         ' off.
-        g3.DrawString(s, f2, b, 6, 25)
+        creditsGraphics.DrawString(s, regularFont, textBrush, 6, 25)
 
         s = "By: Alex R. Morgan"
-        g3.DrawString(s, f, b, 6, 50)
+        creditsGraphics.DrawString(s, boldFont, textBrush, 6, 50)
 
         s = "Copyright (c) 2006. All Rights Reserved."
-        g3.DrawString(s, f2, b, 6, 75)
+        creditsGraphics.DrawString(s, regularFont, textBrush, 6, 75)
 
         s = "SPSS is a trademark of SPSS, Inc."
-        g3.DrawString(s, f2, b, 6, 100)
+        creditsGraphics.DrawString(s, regularFont, textBrush, 6, 100)
 
         s = "Excel is a trademark of Microsoft Corporation"
-        g3.DrawString(s, f2, b, 6, 115)
+        creditsGraphics.DrawString(s, regularFont, textBrush, 6, 115)
 
         s = "Special thanks to:"
-        g3.DrawString(s, f2, b, 6, 140)
+        creditsGraphics.DrawString(s, regularFont, textBrush, 6, 140)
 
         s = "    Chris Walker"
-        g3.DrawString(s, f2, b, 6, 155)
+        creditsGraphics.DrawString(s, regularFont, textBrush, 6, 155)
 
         s = "    Pat Reed"
-        g3.DrawString(s, f2, b, 6, 170)
+        creditsGraphics.DrawString(s, regularFont, textBrush, 6, 170)
 
         s = "10,820 lines of fully managed code in this version!"
-        g3.DrawString(s, f2, b, 6, 195)
+        creditsGraphics.DrawString(s, regularFont, textBrush, 6, 195)
 
     End Sub
 
