@@ -204,7 +204,7 @@ Partial Public Class frmMain
             End If
         Catch x As Exception
             'if there was an erros, tell the user about it
-            MsgBox("An error occured while trying to open the graph canvas." + vbCrLf + vbCrLf + "Details: " + x.Message.ToString, MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, "Open Graph Canvas")
+            MsgBox("An error occured while trying to open the graph canvas." + vbCrLf + vbCrLf + "Details: " + x.Message, MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, "Open Graph Canvas")
         End Try
     End Sub
 
@@ -245,7 +245,7 @@ Partial Public Class frmMain
             End If
         Catch x As Exception
             'if there was an erros, tell the user about it
-            MsgBox("An error occured while trying to save the graph canvas." + vbCrLf + vbCrLf + "Details: " + x.Message.ToString, MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, "Save Graph Canvas")
+            MsgBox("An error occured while trying to save the graph canvas." + vbCrLf + vbCrLf + "Details: " + x.Message, MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, "Save Graph Canvas")
         End Try
     End Sub
 
@@ -295,7 +295,7 @@ Partial Public Class frmMain
             End If
         Catch x As Exception
             'if there was an erros, tell the user about it
-            MsgBox("An error occured while trying to export the graph." + vbCrLf + vbCrLf + "Details: " + x.Message.ToString, MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, "Export Graph")
+            MsgBox("An error occured while trying to export the graph." + vbCrLf + vbCrLf + "Details: " + x.Message, MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, "Export Graph")
         End Try
     End Sub
 
@@ -343,7 +343,7 @@ Partial Public Class frmMain
             End If
         Catch x As Exception
             'if there was an erros, tell the user about it
-            MsgBox("An error occured while trying to print." + vbCrLf + vbCrLf + "Details: " + x.Message.ToString, MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, "Print Statistical Output")
+            MsgBox("An error occured while trying to print." + vbCrLf + vbCrLf + "Details: " + x.Message, MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, "Print Statistical Output")
         End Try
         virtualFont.Dispose()
     End Sub
@@ -361,7 +361,7 @@ Partial Public Class frmMain
             End If
         Catch x As Exception
             'if there was an erros, tell the user about it
-            MsgBox("An error occured while trying to print." + vbCrLf + vbCrLf + "Details: " + x.Message.ToString, MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, "Print Statistical Output")
+            MsgBox("An error occured while trying to print." + vbCrLf + vbCrLf + "Details: " + x.Message, MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, "Print Statistical Output")
         End Try
     End Sub
 

@@ -1052,7 +1052,7 @@ Public Class frmNewGraphWizard
 
     Private Function LoadFailed(ByVal x As Exception) As Boolean
         Var = Nothing
-        MsgBox("An error occured while trying to load the data source." + vbCrLf + vbCrLf + "Details: " + x.Message.ToString, MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, "Load Data")
+        MsgBox("An error occured while trying to load the data source." + vbCrLf + vbCrLf + "Details: " + x.Message, MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, "Load Data")
         Return False
     End Function
 
